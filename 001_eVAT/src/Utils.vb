@@ -378,8 +378,8 @@ Public Class Utils
 
         Try
             AES.Key = System.Text.Encoding.ASCII.GetBytes(pass)
-            AES.Mode = Security.Cryptography.CipherMode.ECB
-            AES.Padding = Security.Cryptography.PaddingMode.PKCS7
+            AES.Mode = CipherMode.ECB
+            AES.Padding = PaddingMode.PKCS7
             AES.GenerateIV()
             Dim DESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
             Dim Buffer As Byte() = Convert.FromBase64String(input)
