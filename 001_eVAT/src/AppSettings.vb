@@ -382,6 +382,7 @@ Public Class RangeAttribute : Inherits Attribute
     Protected t_encryptpasswordfield As Byte() = New Byte() {}
     Protected t_signKeyfield As String = String.Empty
     Protected t_decKeyfield As String = String.Empty
+    Protected t_serverfield As String = "https://api-test.eafa.nav.gov.hu/analyticsService/v1/"
     Protected mailFromfield As String = String.Empty
     Protected mailTofield As String = String.Empty
     Protected mailCCfield As String = String.Empty
@@ -682,6 +683,17 @@ Public Class RangeAttribute : Inherits Attribute
         End Get
         Set(value As String)
             t_decKeyfield = value
+        End Set
+    End Property
+    <DisplayName("TESZT szerver címe")>
+    <Description("A NAV teszt szerverének címe, ahová teszt módban a kérések mennek")>
+    <Category("Teszt üzem")>
+    Public Property t_server As String
+        Get
+            Return t_serverfield
+        End Get
+        Set(value As String)
+            t_serverfield = value
         End Set
     End Property
     <DisplayName("Feladó")>

@@ -74,7 +74,7 @@ Public Class Utils
             ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             Dim szamlaServer As String = String.Empty
             If tesztUsed Then
-                szamlaServer = "https://api-test.eafa.nav.gov.hu/analyticsService/v1/"
+                szamlaServer = My.Settings.OnlineSzamlaSettings.t_server
             Else
                 szamlaServer = "https://api.eafa.nav.gov.hu/analyticsService/v1/"
             End If
@@ -173,7 +173,7 @@ Public Class Utils
 
             Dim szamlaServer As String = String.Empty
             If tesztUsed Then
-                szamlaServer = "https://api-test.eafa.nav.gov.hu/analyticsService/v1/"
+                szamlaServer = My.Settings.OnlineSzamlaSettings.t_server
             End If
             Dim callUrl As String = szamlaServer & e.uri
 
@@ -454,7 +454,7 @@ Public Class Utils
 
         Dim response As New StringBuilder
         response.AppendLine("<?xml version=""1.0"" encoding=""UTF-8""?>")
-        response.AppendLine("<GeneralErrorResponse xmlns:common=""http://schemas.nav.gov.hu/NTCA/1.0/common"" xmlns=""http://schemas.nav.gov.hu/OSA/3.0/api"">")
+        response.AppendLine("<GeneralErrorResponse xmlns:common=""http://schemas.nav.gov.hu/NTCA/1.0/common"" xmlns=""http://schemas.nav.gov.hu/EAR/2.0/api"">")
         response.AppendLine("<common:result>")
         response.AppendLine("<common:funcCode>ERROR</common:funcCode>")
         response.AppendLine("<common:errorCode>" & code & "</common:errorCode>")
