@@ -1,5 +1,3 @@
-Imports System.Xml.Serialization
-
 ''' <summary>
 ''' The declaration check against the shipped schema files, in the library and through xmllint.
 ''' </summary>
@@ -9,13 +7,8 @@ Public Class SchemaTests
     Private ReadOnly bad As String = Path.Combine(Path.GetTempPath(), "schema-bad.xml")
 
     Public Sub New()
-        Dim declaration As New earData.VatDeclarationData With {.declarationInfo = New earData.DeclarationInfoType With {
-            .taxNumber = "12345678", .declarationPeriodStart = #2025-10-01#, .declarationPeriodEnd = #2025-10-31#, .version = "1"}}
-        Dim writer As New StringWriterWithEncoding(Encoding.UTF8)
-        Dim serializer As New XmlSerializer(GetType(earData.VatDeclarationData))
-        serializer.Serialize(writer, declaration)
-        File.WriteAllText(good, writer.ToString())
-        File.WriteAllText(bad, writer.ToString().Replace(">NONE</declarationType>", ">ISMERETLEN</declarationType>"))
+        File.WriteAllText(good, TestDeclaration.Xml())
+        File.WriteAllText(bad, TestDeclaration.Xml().Replace(">NONE</declarationType>", ">ISMERETLEN</declarationType>"))
     End Sub
 
     <Fact>
