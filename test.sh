@@ -7,11 +7,27 @@ export MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 xunit="mono $packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 
+# The stand-in's data, with a customs declaration of today for the programs' "today" queries.
+data=$(mktemp --suffix=.json)
+python3 - "$data" <<'PY'
+import datetime, json, sys
+data = json.load(open("stubs/evat_data.json", encoding="utf-8"))
+today = datetime.date.today()
+data["customsDeclarations"].append({"declarationDigest": {
+    "cdpsId": "MA" + today.strftime("%Y%m%d"), "resolutionId": "HAT-MA", "declarationOperation": "CREATE", "importerTaxNumber": "12345678",
+    "importerSelfTaxationIndicator": True, "indirectRepresentativeSelfTaxationIndicator": False,
+    "taxpointDate": today.isoformat(), "deliveryDate": today.isoformat(), "totalNetAmount": 1000, "totalVatAmount": 270}})
+json.dump(data, open(sys.argv[1], "w", encoding="utf-8"), ensure_ascii=False)
+PY
 port=${EVAT_PORT:-18080}
-python3 stubs/evat_server.py --port "$port" --data stubs/evat_data.json &
+python3 stubs/evat_server.py --port "$port" --data "$data" &
 server=$!
 trap 'kill $server' EXIT
 export EVAT_SERVER="http://127.0.0.1:$port/analyticsService/v1/"
 sleep 1
 
 $xunit 001_eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow
+# The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
+for tests in 003_tesztvb/tests/bin/Debug/net48/tesztvb.Tests.dll; do
+    (cd "$(dirname "$tests")" && xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain)
+done

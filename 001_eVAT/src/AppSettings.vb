@@ -23,7 +23,7 @@ Imports System.IO
         Dim strConfig As String = Nothing
         Try
             Dim TempFile As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location) & "\" & SettingsFile
-            If SettingsFile.StartsWith("\\") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
+            If SettingsFile.StartsWith("\\") Or SettingsFile.StartsWith("/") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
             If IO.File.Exists(TempFile) Then
                 oReader = New StringReader(IO.File.ReadAllText(TempFile))
                 Load = DirectCast(oSerializer.Deserialize(oReader), AppSettings)
@@ -84,7 +84,7 @@ Imports System.IO
             oSerializer.Serialize(oWriter, Me)
             Dim strConfig As String = Nothing
             Dim TempFile As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location) & "\" & SettingsFile
-            If SettingsFile.StartsWith("\\") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
+            If SettingsFile.StartsWith("\\") Or SettingsFile.StartsWith("/") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
             Dim writer As New StreamWriter(TempFile)
             writer.Write(oWriter)
             writer.Close()

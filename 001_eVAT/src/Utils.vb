@@ -927,7 +927,7 @@ Public Class Utils
     Public Shared Sub Initparams(SettingsFile As String)
         My.Settings.OnlineSzamlaSettings = New AppSettings()
         Dim cfg As String = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location) & "\" & SettingsFile
-        If SettingsFile.StartsWith("\\") Or SettingsFile.Contains(":") Then cfg = SettingsFile
+        If SettingsFile.StartsWith("\\") Or SettingsFile.StartsWith("/") Or SettingsFile.Contains(":") Then cfg = SettingsFile
         My.Settings.OnlineSzamlaSettings = My.Settings.OnlineSzamlaSettings.Load(cfg)
     End Sub
 

@@ -70,7 +70,7 @@ Public Class Form1
 
         Select Case ext
             Case ".jpg", ".jpeg"
-                request.fileExtension = FileExtensionType.JPG
+                request.fileExtension = FileExtensionType.JPEG
         End Select
 
         Select Case ext
@@ -81,7 +81,7 @@ Public Class Form1
         request.contentHash = New CryptoType
         request.contentHash.cryptoType = "SHA3-512"
         ' The hash covers the raw file bytes, the same bytes sent as the multipart body below.
-        request.contentHash.Value = SHA3.SHA3.CalculateSHA3(fileData, SHA3.SHA3Bitsize.SHA3_512)
+        request.contentHash.Value = SHA3.SHA3.CalculateSHA3(fileData, SHA3.SHA3Bitsize.SHA512)
 
         request.AttachmentData = fileData
 
@@ -224,8 +224,8 @@ Public Class Form1
         request.contentHash.cryptoType = "SHA3-512"
         ' The hash is taken over the file's UTF-8 text as a string. m2mUploadButton_Click instead
         ' reads a ready-made hash from HASH.txt.
-        request.contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlContent, SHA3.SHA3Bitsize.SHA3_512)
-        request.declarationSchema = DeclarationSchemaType.eardata_2_0
+        request.contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlContent, SHA3.SHA3Bitsize.SHA512)
+        request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
         request.xsdVersion = "eardata_2.0"
 
         request.requestPeriodStart = "2025-10-01" ' Kérési időszak kezdete
@@ -304,7 +304,7 @@ Public Class Form1
         Dim xmlContent As String = File.ReadAllText(xmlFileTextBox.Text, Encoding.UTF8)
 
         ' SHA3-512 hash az EGÉSZ XML-re
-        Dim hashValue As String = SHA3.SHA3.CalculateSHA3(xmlContent, SHA3.SHA3Bitsize.SHA3_512)
+        Dim hashValue As String = SHA3.SHA3.CalculateSHA3(xmlContent, SHA3.SHA3Bitsize.SHA512)
 
         ' 1) Tömörítés
         Dim compressed As Byte() = Utils.CompressString(xmlContent)
@@ -431,7 +431,7 @@ Public Class Form1
 
         ' Comes from the finalize reply or from State.xml.
         request.declarationProcessingId = declarationProcessingIdTextBox.Text
-        request.declarationSchema = DeclarationSchemaType.eardata_2_0
+        request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
 
         Dim requestXML As String = request.GenXML()
         Dim requestXMLBuilder As XDocument = XDocument.Parse(requestXML)
@@ -469,7 +469,7 @@ Public Class Form1
         Dim request As New QueryDeclarationProcessingStatusRequest
 
         request.declarationProcessingId = declarationProcessingIdTextBox.Text
-        request.declarationSchema = DeclarationSchemaType.eardata_2_0
+        request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
 
         Dim requestXML As String = request.GenXML()
         Dim requestXMLBuilder As XDocument = XDocument.Parse(requestXML)
@@ -511,7 +511,7 @@ Public Class Form1
         ' 2. Létrehozzuk a kérés objektumot
         Dim request As New QueryCustomsDeclarationDigestRequest
         request.page = 1
-        request.declarationDirection = DeclarationDirectionType.DECLARATION_OUTBOUND
+        request.declarationDirection = DeclarationDirectionType.IMPORTER
         request.declarationQueryParams = New DeclarationQueryType
         Dim req As MandatoryDeclarationQueryParamsType = New MandatoryDeclarationQueryParamsType
         req.declarationDateFrom = Date.Now
@@ -577,7 +577,7 @@ Public Class Form1
 
         request.resolutionId = ""
         request.cdpsId = ""
-        request.declarationDirection = DeclarationDirectionType.DECLARATION_OUTBOUND
+        request.declarationDirection = DeclarationDirectionType.IMPORTER
 
         Dim requestXML As String = request.GenXML()
         Dim requestXMLBuilder As XDocument = XDocument.Parse(requestXML)
@@ -772,7 +772,7 @@ Public Class Form1
         Dim request As New QueryVatDeclarationDataRequest
 
         request.declarationProcessingId = declarationProcessingIdTextBox.Text
-        request.declarationSchema = DeclarationSchemaType.eardata_2_0
+        request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
 
         Dim requestXML As String = request.GenXML()
         Dim requestXMLBuilder As XDocument = XDocument.Parse(requestXML)
@@ -845,10 +845,10 @@ Public Class Form1
                         igDateTimePicker.Value = .declarationPeriodEnd
                         ' Enum.GetName returns Nothing for a value outside the enum, which leaves
                         ' the box empty.
-                        declarationTypeTextBox.Text = DeclarationTypeType.GetName(GetType(DeclarationTypeType), .declarationType)
-                        declarationKindTextBox.Text = DeclarationKindType.GetName(GetType(DeclarationKindType), .declarationKind)
-                        declarationFrequencyTextBox.Text = DeclarationFrequencyType.GetName(GetType(DeclarationFrequencyType), .declarationFrequency)
-                        declarationMethodTextBox.Text = DeclarationMethodType.GetName(GetType(DeclarationMethodType), .declarationMethod)
+                        declarationTypeTextBox.Text = earData.DeclarationTypeType.GetName(GetType(earData.DeclarationTypeType), .declarationType)
+                        declarationKindTextBox.Text = earData.DeclarationKindType.GetName(GetType(earData.DeclarationKindType), .declarationKind)
+                        declarationFrequencyTextBox.Text = earData.DeclarationFrequencyType.GetName(GetType(earData.DeclarationFrequencyType), .declarationFrequency)
+                        declarationMethodTextBox.Text = earData.DeclarationMethodType.GetName(GetType(earData.DeclarationMethodType), .declarationMethod)
                         versionTextBox.Text = .version
                         navCorrestionCheckBox.Checked = .navCorrection
 
@@ -861,7 +861,7 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Returns False only when the validator's message contains "Schema validation failed"; a null
+    ''' Returns False when the validator reports anything but "XML OK"; a null
     ''' message counts as valid. The message box appears on every call, success included.
     ''' </summary>
     Private Function ValidateXML(xml As String) As Boolean
@@ -875,7 +875,7 @@ Public Class Form1
         MessageBox.Show(resultmsg)
 
         ' Eredmény alapján döntünk
-        If resultmsg IsNot Nothing AndAlso resultmsg.Contains("Schema validation failed") Then
+        If resultmsg IsNot Nothing AndAlso resultmsg <> "XML OK" Then
             Return False
         Else
             Return True
@@ -1021,9 +1021,10 @@ Public Class Form1
 
         ' eVAT által generált partíciós fájlok:
         ' auto.xml.gz.0, auto.xml.gz.1, auto.xml.gz.2, auto.xml.gz.3 ...
+        ' The pattern also matches the GZIP itself, which is not a partition.
         Dim partitions = Directory.GetFiles(
         xmlDir,
-        Path.GetFileName(xmlPath) & ".gz.*")
+        Path.GetFileName(xmlPath) & ".gz.*").Where(Function(f) Path.GetFileName(f) <> Path.GetFileName(gzPath)).ToArray()
 
         ' Names sort as text, and the loop below numbers them by position, so the file at sorted
         ' index i is sent as partition i+1. With suffixes .0, .1 and .2, the .0 file becomes
@@ -1048,7 +1049,7 @@ Public Class Form1
         .Value = reqHashValue
     }
 
-        request.declarationSchema = DeclarationSchemaType.eardata_2_0
+        request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
         request.xsdVersion = "eardata_2.0"
         ' The request period comes from the declaration file's own header, not from fixed dates as
         ' in manageDeclarationUploadButton_Click.
