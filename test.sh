@@ -28,6 +28,6 @@ sleep 1
 
 $xunit 001_eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow
 # The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
-for tests in 003_tesztvb/tests/bin/Debug/net48/tesztvb.Tests.dll; do
+for tests in 003_tesztvb/tests/bin/Debug/net48/tesztvb.Tests.dll 002_tesztC/tests/bin/Debug/net48/tesztC.Tests.dll; do
     (cd "$(dirname "$tests")" && xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain)
 done

@@ -153,11 +153,11 @@ namespace teszt_C
             var fileExtesion = System.IO.Path.GetExtension(attachmentTextBox.Text).ToLower();
             ((earAPI.ManageAttachmentUploadRequestType)request).fileName = System.IO.Path.GetFileNameWithoutExtension(attachmentTextBox.Text);
             if (fileExtesion == ".pdf")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.pdf;
+                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.PDF;
             if (fileExtesion == ".jpg" || fileExtesion == ".jpeg")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.jpeg;
+                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.JPEG;
             if (fileExtesion == ".png")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.png;
+                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.PNG;
             ((earAPI.ManageAttachmentUploadRequestType)request).contentHash = new earAPI.CryptoType();
 
             ((earAPI.ManageAttachmentUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
@@ -246,7 +246,7 @@ namespace teszt_C
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash = new earAPI.CryptoType();
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlFile, SHA3.SHA3Bitsize.SHA512);
-            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.NAV_1_0;
+            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             ((earAPI.ManageDeclarationUploadRequestType)request).xsdVersion = "eardata_2.0";
             ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = Convert.ToDateTime("2025-10-01");
             ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = Convert.ToDateTime("2025-10-31");
@@ -364,7 +364,7 @@ namespace teszt_C
 
             earAPI.ManageDeclarationSubmissionRequest request = new earAPI.ManageDeclarationSubmissionRequest();
             ((earAPI.ManageDeclarationSubmissionRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.ManageDeclarationSubmissionRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.NAV_1_0;
+            ((earAPI.ManageDeclarationSubmissionRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
@@ -391,7 +391,7 @@ namespace teszt_C
         { // Handles queryDeclarationProcessingStatusButton.Click
             earAPI.QueryDeclarationProcessingStatusRequest request = new earAPI.QueryDeclarationProcessingStatusRequest();
             ((earAPI.QueryDeclarationProcessingStatusRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.QueryDeclarationProcessingStatusRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.NAV_1_0;
+            ((earAPI.QueryDeclarationProcessingStatusRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
@@ -419,7 +419,7 @@ namespace teszt_C
         { // Handles queryCustomsDeclarationDigestButton.Click
             earAPI.QueryCustomsDeclarationDigestRequest request = new earAPI.QueryCustomsDeclarationDigestRequest();
             ((earAPI.QueryCustomsDeclarationDigestRequestType)request).page = 1;
-            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.INBOUND;
+            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
             ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationQueryParams = new earAPI.DeclarationQueryType();
             earAPI.MandatoryDeclarationQueryParamsType mandatoryDeclarationQueryParams = new earAPI.MandatoryDeclarationQueryParamsType();
             mandatoryDeclarationQueryParams.declarationDateFrom = System.DateTime.Now;
@@ -467,7 +467,7 @@ namespace teszt_C
             earAPI.QueryCustomsDeclarationTaxCodeRequest request = new earAPI.QueryCustomsDeclarationTaxCodeRequest();
             ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).resolutionId = "";
             ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).cdpsId = "";
-            ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.INBOUND;
+            ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
             var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
@@ -607,7 +607,7 @@ namespace teszt_C
         { // Handles queryVatDeclarationDataButton.Click
             earAPI.QueryVatDeclarationDataRequest request = new earAPI.QueryVatDeclarationDataRequest();
             ((earAPI.QueryVatDeclarationDataRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.QueryVatDeclarationDataRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.NAV_1_0;
+            ((earAPI.QueryVatDeclarationDataRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
@@ -682,7 +682,7 @@ namespace teszt_C
             var eVatdataSchemaValidator = new earDataSchemaValidator();
             var result = eVatdataSchemaValidator.Validate(xml, Settings.Default.OnlineSzamlaSettings.testXSDpath);
             System.Windows.Forms.MessageBox.Show(result);
-            if (result != null && result.Contains("Schema validation failed"))
+            if (result != null && result != "XML OK")
             {
                 return false;
 
@@ -794,6 +794,7 @@ namespace teszt_C
             var partitionFiles = System.IO.Directory.GetFiles(
                     outputDir,
                     System.IO.Path.GetFileName(xmlPath) + ".gz.*")
+                .Where(f => System.IO.Path.GetFileName(f) != System.IO.Path.GetFileName(gzFile)) // the pattern also matches the GZIP itself
                 .OrderBy(f => f)
                 .ToArray();
 
@@ -807,7 +808,7 @@ namespace teszt_C
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash = new earAPI.CryptoType();
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.Value = contentHash;
-            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.NAV_1_0;
+            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             ((earAPI.ManageDeclarationUploadRequestType)request).xsdVersion = "eardata_2.0";
             ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = ((earData.VatDeclarationDataType)validDeclarationData).declarationInfo.declarationPeriodStart;
             ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = ((earData.VatDeclarationDataType)validDeclarationData).declarationInfo.declarationPeriodEnd;
