@@ -1,5 +1,5 @@
 #!/usr/bin/env bash
-# Builds every project of eVAT.sln and runs all tests under Mono, against the e-VAT stand-in.
+# Builds every project of eVAT.sln and runs all tests under Mono, against the stand-ins in stubs/.
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build eVAT.sln -nologo -v q
@@ -22,9 +22,15 @@ PY
 port=${EVAT_PORT:-18080}
 python3 stubs/evat_server.py --port "$port" --data "$data" &
 server=$!
-trap 'kill $server' EXIT
 export EVAT_SERVER="http://127.0.0.1:$port/analyticsService/v1/"
-sleep 1
+sqlport=${EVAT_SQL_PORT:-14330}
+python3 stubs/tds_server.py --port "$sqlport" --login evat --password Titok-123 &
+sqlserver=$!
+trap 'kill $server $sqlserver' EXIT
+export EVAT_SQL="Data Source=127.0.0.1,$sqlport;User ID=evat;Password=Titok-123"
+for p in "$port" "$sqlport"; do
+    for i in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$p") 2>/dev/null && break; sleep 0.2; done
+done
 
 $xunit 001_eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow
 # The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
