@@ -134,10 +134,10 @@ class Service:
             moment = dt.datetime.fromisoformat(timestamp.replace("Z", "+00:00")).strftime("%Y%m%d%H%M%S")
         except ValueError:
             raise ServiceError(400, "INVALID_REQUEST", "Hibás időbélyeg: " + timestamp)
-        signature = text(user, "requestSignature", "")
-        if extra is not None and signature != sha3((request_id + moment + account["signKey"] + extra).encode()):
+        signed, signature = request_id + moment + account["signKey"], text(user, "requestSignature", "")
+        if extra is not None and signature != sha3((signed + extra).encode()):
             raise ServiceError(401, "INVALID_REQUEST_SIGNATURE", "Hibás kérés aláírás")
-        return account, request_id, request_id + moment + account["signKey"], signature
+        return account, request_id, signed, signature
 
     def find(self, table, key, login, what):
         item = table.get(key or "")
@@ -317,7 +317,8 @@ class Service:
         when = day(text(root, "taxpointDate", ""))
         for catalog in self.data["taxCodeCatalogs"]:
             if day(catalog["validFrom"]) <= when <= day(catalog["validTo"]):
-                return emit(reply, "taxCodeCatalog", catalog)
+                emit(reply, "taxCodeCatalog", catalog)
+                return
         raise ServiceError(400, "INVALID_REQUEST", "Nincs érvényes adókód katalógus erre a napra: %s" % when)
 
     def queryInvoiceTaxCode(self, root, account, reply, parts):
