@@ -32,7 +32,8 @@ for p in "$port" "$sqlport"; do
     for i in $(seq 50); do (echo > "/dev/tcp/127.0.0.1/$p") 2>/dev/null && break; sleep 0.2; done
 done
 
-$xunit 001_eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow
+# -noappdomain: unloading the tests' domain sometimes hangs Mono's timer thread after the last test.
+$xunit 001_eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow -noappdomain
 # The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
 for tests in 003_tesztvb/tests/bin/Debug/net48/tesztvb.Tests.dll 002_tesztC/tests/bin/Debug/net48/tesztC.Tests.dll; do
     (cd "$(dirname "$tests")" && xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain)
