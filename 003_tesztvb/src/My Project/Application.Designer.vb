@@ -21,5 +21,11 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.teszt_vb.Form1
         End Sub
+
+        ' A button's exception is shown to the user, and the program goes on.
+        Private Sub MyApplication_UnhandledException(sender As Object, e As Global.Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
+            Global.System.Windows.Forms.MessageBox.Show(e.Exception.Message, "Hiba", Global.System.Windows.Forms.MessageBoxButtons.OK, Global.System.Windows.Forms.MessageBoxIcon.Error)
+            e.ExitApplication = False
+        End Sub
     End Class
 End Namespace
