@@ -13,12 +13,20 @@ Public Class UIUtils
 
     ''' <summary>
     ''' Shows the settings in frmSetProperty and saves them to OnlineSzamla.config when the user
-    ''' stores them ("Tárol").
+    ''' stores them ("Tárol"). The grid edits the settings in place, so when the user discards, they
+    ''' get back the values stored in OnlineSzamla.config.
     ''' </summary>
     Public Shared Sub Settings(settings As AppSettings)
         Using dialog As New frmSetProperty
             dialog.PropertyGrid1.SelectedObject = settings
-            If dialog.ShowDialog() = DialogResult.Yes Then settings.Save()
+            If dialog.ShowDialog() = DialogResult.Yes Then
+                settings.Save()
+            Else
+                Dim stored = settings.Load()
+                For Each p In GetType(AppSettings).GetProperties()
+                    If p.CanWrite AndAlso Not p.IsDefined(GetType(System.Xml.Serialization.XmlIgnoreAttribute), False) Then p.SetValue(settings, p.GetValue(stored))
+                Next
+            End If
         End Using
     End Sub
 

@@ -169,7 +169,13 @@ Public Class frmFileViewer
 
         'lezárjuk a dokumentumot és beállítjuk a formázási adatokat a RichTextBoxnak.
         rtfdata.AppendLine("\par}")
-        rtb.Rtf = rtfdata.ToString()
+        ' Letters beyond ASCII go in as RTF's \uN? escapes (N signed 16-bit); Mono's RichTextBox
+        ' reads a raw one as "?".
+        Dim rtf As New StringBuilder
+        For Each c As Char In rtfdata.ToString()
+            If AscW(c) > 127 Then rtf.Append("\u" & If(AscW(c) > 32767, AscW(c) - 65536, AscW(c)) & "?") Else rtf.Append(c)
+        Next
+        rtb.Rtf = rtf.ToString()
 
     End Sub
 

@@ -501,6 +501,8 @@ namespace teszt_C
             var response = ((earAPI.BasicEVatRequestType)request).response;
             var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
+            // An error reply is only shown.
+            if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDocumentListResponse qdresponse = new earAPI.QueryDocumentListResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
@@ -519,6 +521,7 @@ namespace teszt_C
             var response = ((earAPI.BasicEVatRequestType)request).response;
             var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
+            if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDocumentListResultResponse qdresponse = new earAPI.QueryDocumentListResultResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResultResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
@@ -537,7 +540,8 @@ namespace teszt_C
             RichTextBox1.Text = Utils.PrettyXML(xml);
             ((earAPI.BasicEVatRequestType)request).Send(xml);
             var response = ((earAPI.BasicEVatRequestType)request).response;
-            RichTextBox2.Text = response;
+            RichTextBox2.Text = string.IsNullOrEmpty(response) ? Utils.PrettyXML(((earAPI.BasicEVatRequestType)request).errorresponse) : response;
+            if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDeclarationListResponse qdresponse = new earAPI.QueryDeclarationListResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationListResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
@@ -795,7 +799,7 @@ namespace teszt_C
                     outputDir,
                     System.IO.Path.GetFileName(xmlPath) + ".gz.*")
                 .Where(f => System.IO.Path.GetFileName(f) != System.IO.Path.GetFileName(gzFile)) // the pattern also matches the GZIP itself
-                .OrderBy(f => f)
+                .OrderBy(f => int.Parse(System.IO.Path.GetExtension(f).Substring(1)))
                 .ToArray();
 
             if (partitionFiles.Length == 0)
@@ -841,7 +845,8 @@ namespace teszt_C
             }
 
             declarationIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId;
-            mduigDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidFrom;
+            mdutolDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidFrom;
+            mduigDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidTo;
             cancelIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).cancelledDeclarationUploadId;
 
             if (string.IsNullOrWhiteSpace(((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId))
@@ -914,6 +919,7 @@ namespace teszt_C
             string xmlFile = System.IO.File.ReadAllText(xmlFileTextBox.Text, System.Text.Encoding.UTF8);
             using (var viewer = new frmFileViewer())
             {
+                viewer.XMLencoding = System.Text.Encoding.UTF8;
                 viewer.XMLString = xmlFile;
                 viewer.ShowDialog();
             }

@@ -43,6 +43,23 @@ namespace teszt_C.Tests
                 }));
                 Assert.Contains("<mailFrom>konyveles@example.hu</mailFrom>", File.ReadAllText(Path.Combine(ProgramFolder, "OnlineSzamla.config")));
                 Assert.Equal("konyveles@example.hu", Utils.GetSettingsProperty("mailFrom"));
+                // A change that is discarded is neither kept in the program's settings nor stored by the next "Tárol".
+                AppSettings programSettings = null;
+                ClickAndAnswer(form, "settingsButton", Answer("frmSetProperty", dialog =>
+                {
+                    programSettings = (AppSettings)Find<PropertyGrid>(dialog, "PropertyGrid1").SelectedObject;
+                    programSettings.mailFrom = "elvetett@example.hu";
+                    Find<Button>(dialog, "Button1").Enabled = true;
+                    dialog.BeginInvoke((Action)dialog.Close);
+                }), Answer("MessageBoxForm", dialog => dialog.DialogResult = DialogResult.Yes));
+                Assert.Equal("konyveles@example.hu", programSettings.mailFrom);
+                ClickAndAnswer(form, "settingsButton", Answer("frmSetProperty", dialog =>
+                {
+                    var store = Find<Button>(dialog, "Button1");
+                    store.Enabled = true;
+                    store.PerformClick();
+                }));
+                Assert.Contains("<mailFrom>konyveles@example.hu</mailFrom>", File.ReadAllText(Path.Combine(ProgramFolder, "OnlineSzamla.config")));
             });
         }
 
@@ -80,9 +97,10 @@ namespace teszt_C.Tests
             var shown = new List<string>();
             WithForm(StandInSettings(), form =>
             {
-                Find<TextBox>(form, "xmlFileTextBox").Text = DeclarationFile();
+                Find<TextBox>(form, "xmlFileTextBox").Text = DeclarationFile(DeclarationXml().Replace(">1</version>", ">VP-Árvíztűrő-1</version>"));
                 ClickAndAnswer(form, "XMLButton", CloseViewer(shown));
                 Assert.Contains("declarationPeriodStart", shown.Single());
+                Assert.Contains("VP-Árvíztűrő-1", shown.Single());
             });
         }
 
@@ -202,14 +220,17 @@ namespace teszt_C.Tests
             var file = DeclarationFile();
             var gz = Utils.CompressString(File.ReadAllText(file));
             File.WriteAllBytes(file + ".gz", gz);
-            File.WriteAllBytes(file + ".gz.0", gz.Take(gz.Length / 2).ToArray());
-            File.WriteAllBytes(file + ".gz.1", gz.Skip(gz.Length / 2).ToArray());
+            // Twelve partitions, so that ".10" and ".11" would come before ".2" in text order.
+            for (var i = 0; i < 12; i++)
+                File.WriteAllBytes(file + ".gz." + i, gz.Skip(i * gz.Length / 12).Take((i + 1) * gz.Length / 12 - i * gz.Length / 12).ToArray());
             File.WriteAllText(Path.Combine(Path.GetDirectoryName(file), "HASH.txt"), eVAT.SHA3.SHA3.CalculateSHA3(File.ReadAllText(file), eVAT.SHA3.SHA3Bitsize.SHA512));
             WithForm(StandInSettings(), form =>
             {
                 Find<TextBox>(form, "xmlFileTextBox").Text = file;
                 Click(form, "m2mUploadButton");
-                Assert.Equal("2", Text(form, "partitionTextBox"));
+                Assert.Equal("12", Text(form, "partitionTextBox"));
+                // The stand-in's upload id is valid for one day.
+                Assert.Equal(TimeSpan.FromDays(1), Find<DateTimePicker>(form, "mduigDateTimePicker").Value - Find<DateTimePicker>(form, "mdutolDateTimePicker").Value);
                 Click(form, "manageDeclarationFinalizeButton");
                 Assert.Contains("declarationProcessingId", Text(form, "RichTextBox2"));
             });
@@ -317,8 +338,12 @@ namespace teszt_C.Tests
             settings.t_password = "rossz jelszó";
             WithForm(settings, form =>
             {
-                Click(form, "queryAttachmentListButton");
-                Assert.Contains("<common:errorCode>INVALID_SECURITY_USER</common:errorCode>", Text(form, "RichTextBox2"));
+                foreach (var button in new[] { "queryAttachmentListButton", "queryDocumentListButton", "queryDocumentListResultButton", "queryDeclarationListButton" })
+                {
+                    Find<RichTextBox>(form, "RichTextBox2").Text = "";
+                    Click(form, button);
+                    Assert.Contains("<common:errorCode>INVALID_SECURITY_USER</common:errorCode>", Text(form, "RichTextBox2"));
+                }
             });
         }
     }

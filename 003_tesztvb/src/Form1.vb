@@ -625,10 +625,10 @@ Public Class Form1
         RichTextBox2.Text = Utils.PrettyXML(If(String.IsNullOrEmpty(responseXMLstr), errorresponseXMLstr, responseXMLstr))
 
         ' C) StringReader a válasz stringhez
+        ' An error reply is only shown.
+        If String.IsNullOrEmpty(request.response) Then Exit Sub
         Dim response As New QueryDocumentListResponse
         Dim serializer As New XmlSerializer(GetType(QueryDocumentListResponse))
-        ' Unlike most handlers, this deserializes whatever came back; with no reply body it
-        ' throws.
         Using reader As TextReader = New StringReader(request.response)
             response = DirectCast(serializer.Deserialize(reader), QueryDocumentListResponse)
         End Using
@@ -651,6 +651,7 @@ Public Class Form1
         Dim errorresponseXMLstr As String = request.errorresponse
         RichTextBox2.Text = Utils.PrettyXML(If(String.IsNullOrEmpty(responseXMLstr), errorresponseXMLstr, responseXMLstr))
 
+        If String.IsNullOrEmpty(request.response) Then Exit Sub
         Dim response As New QueryDocumentListResultResponse
         Dim serializer As New XmlSerializer(GetType(QueryDocumentListResultResponse))
         Using reader As TextReader = New StringReader(request.response)
@@ -680,6 +681,7 @@ Public Class Form1
         Dim errorresponseXMLstr As String = request.errorresponse
         RichTextBox2.Text = Utils.PrettyXML(If(String.IsNullOrEmpty(responseXMLstr), errorresponseXMLstr, responseXMLstr))
 
+        If String.IsNullOrEmpty(request.response) Then Exit Sub
         Dim response As New QueryDeclarationListResponse
         Dim serializer As New XmlSerializer(GetType(QueryDeclarationListResponse))
         Using reader As TextReader = New StringReader(request.response)
@@ -1026,10 +1028,10 @@ Public Class Form1
         xmlDir,
         Path.GetFileName(xmlPath) & ".gz.*").Where(Function(f) Path.GetFileName(f) <> Path.GetFileName(gzPath)).ToArray()
 
-        ' Names sort as text, and the loop below numbers them by position, so the file at sorted
-        ' index i is sent as partition i+1. With suffixes .0, .1 and .2, the .0 file becomes
-        ' partition 1.
-        Array.Sort(partitions) ' biztosítjuk a sorrendet
+        ' Sorted by the number after the last dot, and the loop below numbers them by position, so
+        ' the file at sorted index i is sent as partition i+1. With suffixes .0, .1 and .2, the .0
+        ' file becomes partition 1.
+        partitions = partitions.OrderBy(Function(f) CInt(Path.GetExtension(f).Substring(1))).ToArray() ' biztosítjuk a sorrendet
 
         If partitions.Length = 0 Then
             Throw New Exception("Az eVAT Tool által generált GZIP partíciók nem találhatók.")
@@ -1095,7 +1097,8 @@ Public Class Form1
 
         ' UI adatok kitöltése
         declarationIDTextBox.Text = uploadResponse.declarationUploadId
-        mduigDateTimePicker.Value = uploadResponse.declarationUploadValidFrom
+        mdutolDateTimePicker.Value = uploadResponse.declarationUploadValidFrom
+        mduigDateTimePicker.Value = uploadResponse.declarationUploadValidTo
         cancelIDTextBox.Text = uploadResponse.cancelledDeclarationUploadId
 
         ' Checked after the UI fields are set, so a blank id is already shown when this throws; it
@@ -1183,6 +1186,7 @@ Public Class Form1
         Dim xmlContent As String = File.ReadAllText(xmlFileTextBox.Text, Encoding.UTF8)
         'megjelenítjük a kiválasztott állományt
         Dim ablak As New frmFileViewer
+        ablak.XMLencoding = Encoding.UTF8
         ablak.XMLString = xmlContent
         ablak.ShowDialog()
 

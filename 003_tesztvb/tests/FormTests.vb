@@ -31,6 +31,23 @@ Public Class FormTests
                         End Sub))
                      Assert.Contains("<mailFrom>konyveles@example.hu</mailFrom>", File.ReadAllText(Path.Combine(programFolder, "OnlineSzamla.config")))
                      Assert.Equal("konyveles@example.hu", Utils.GetSettingsProperty("mailFrom"))
+                     ' A change that is discarded is neither kept in the program's settings nor stored by the next "Tárol".
+                     Dim programSettings As AppSettings = Nothing
+                     ClickAndAnswer(form, "settingsButton", Answer("frmSetProperty",
+                        Sub(dialog)
+                            programSettings = DirectCast(Find(Of PropertyGrid)(dialog, "PropertyGrid1").SelectedObject, AppSettings)
+                            programSettings.mailFrom = "elvetett@example.hu"
+                            Find(Of Button)(dialog, "Button1").Enabled = True
+                            dialog.BeginInvoke(New Action(AddressOf dialog.Close))
+                        End Sub), Answer("MessageBoxForm", Sub(dialog) dialog.DialogResult = DialogResult.Yes))
+                     Assert.Equal("konyveles@example.hu", programSettings.mailFrom)
+                     ClickAndAnswer(form, "settingsButton", Answer("frmSetProperty",
+                        Sub(dialog)
+                            Dim store = Find(Of Button)(dialog, "Button1")
+                            store.Enabled = True
+                            store.PerformClick()
+                        End Sub))
+                     Assert.Contains("<mailFrom>konyveles@example.hu</mailFrom>", File.ReadAllText(Path.Combine(programFolder, "OnlineSzamla.config")))
                  End Sub)
     End Sub
 
@@ -66,9 +83,12 @@ Public Class FormTests
         Dim shown As New List(Of String)
         WithForm(StandInSettings(),
                  Sub(form)
-                     Find(Of TextBox)(form, "xmlFileTextBox").Text = DeclarationFile()
+                     Dim file As String = DeclarationFile()
+                     IO.File.WriteAllText(file, TestDeclaration.Xml().Replace(">1</version>", ">VP-Árvíztűrő-1</version>"))
+                     Find(Of TextBox)(form, "xmlFileTextBox").Text = file
                      ClickAndAnswer(form, "XMLButton", CloseViewer(shown))
                      Assert.Contains("declarationPeriodStart", shown.Single())
+                     Assert.Contains("VP-Árvíztűrő-1", shown.Single())
                  End Sub)
     End Sub
 
@@ -180,15 +200,19 @@ Public Class FormTests
         Dim xml As String = IO.File.ReadAllText(file)
         Dim gz As Byte() = Utils.CompressString(xml)
         IO.File.WriteAllBytes(file & ".gz", gz)
-        IO.File.WriteAllBytes(file & ".gz.0", gz.Take(gz.Length \ 2).ToArray())
-        IO.File.WriteAllBytes(file & ".gz.1", gz.Skip(gz.Length \ 2).ToArray())
+        ' Twelve partitions, so that ".10" and ".11" would come before ".2" in text order.
+        For i = 0 To 11
+            IO.File.WriteAllBytes(file & ".gz." & i, gz.Skip(i * gz.Length \ 12).Take((i + 1) * gz.Length \ 12 - i * gz.Length \ 12).ToArray())
+        Next
         IO.File.WriteAllText(Path.Combine(Path.GetDirectoryName(file), "HASH.txt"), SHA3.SHA3.CalculateSHA3(xml, SHA3.SHA3Bitsize.SHA512))
         WithForm(StandInSettings(),
                  Sub(form)
                      Find(Of TextBox)(form, "xmlFileTextBox").Text = file
                      Click(form, "m2mUploadButton")
-                     Assert.Equal("2", Text(form, "partitionTextBox"))
+                     Assert.Equal("12", Text(form, "partitionTextBox"))
                      Assert.Equal(Text(form, "declarationIDTextBox"), Text(form, "declarationUploadIDTextBox"))
+                     ' The stand-in's upload id is valid for one day.
+                     Assert.Equal(TimeSpan.FromDays(1), Find(Of DateTimePicker)(form, "mduigDateTimePicker").Value - Find(Of DateTimePicker)(form, "mdutolDateTimePicker").Value)
                      Click(form, "manageDeclarationFinalizeButton")
                      Assert.Contains("declarationProcessingId", Text(form, "RichTextBox2"))
                  End Sub)
@@ -285,8 +309,11 @@ Public Class FormTests
         settings.t_password = "rossz jelszó"
         WithForm(settings,
                  Sub(form)
-                     Click(form, "queryAttachmentListButton")
-                     Assert.Contains("<common:errorCode>INVALID_SECURITY_USER</common:errorCode>", Text(form, "RichTextBox2"))
+                     For Each button In {"queryAttachmentListButton", "queryDocumentListButton", "queryDocumentListResultButton", "queryDeclarationListButton"}
+                         Find(Of RichTextBox)(form, "RichTextBox2").Text = ""
+                         Click(form, button)
+                         Assert.Contains("<common:errorCode>INVALID_SECURITY_USER</common:errorCode>", Text(form, "RichTextBox2"))
+                     Next
                  End Sub)
     End Sub
 End Class
