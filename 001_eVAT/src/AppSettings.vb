@@ -47,7 +47,7 @@ Imports System.IO
                     con.Open()
                     Using Reader As SqlClient.SqlDataReader = cmd.ExecuteReader
                         While Reader.Read()
-                            strConfig = Reader("navonlineparam")
+                            strConfig = Reader("navonlineparam").ToString()
                         End While
                     End Using
                 End Using

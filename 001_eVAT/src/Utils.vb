@@ -70,7 +70,6 @@ Public Class Utils
     Public Shared Sub Send(ByVal e As SendRequestEventArgs)
 
         Try
-            tesztUsed = True
             ServicePointManager.SecurityProtocol = System.Net.SecurityProtocolType.Tls12
             Dim szamlaServer As String = String.Empty
             If tesztUsed Then
@@ -160,7 +159,6 @@ Public Class Utils
     End Sub
     Public Shared Sub SendMultipart(e As SendRequestEventArgs)
 
-        tesztUsed = True
         Try
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
@@ -174,6 +172,8 @@ Public Class Utils
             Dim szamlaServer As String = String.Empty
             If tesztUsed Then
                 szamlaServer = My.Settings.OnlineSzamlaSettings.t_server
+            Else
+                szamlaServer = "https://api.eafa.nav.gov.hu/analyticsService/v1/"
             End If
             Dim callUrl As String = szamlaServer & e.uri
 
@@ -458,7 +458,7 @@ Public Class Utils
         response.AppendLine("<common:result>")
         response.AppendLine("<common:funcCode>ERROR</common:funcCode>")
         response.AppendLine("<common:errorCode>" & code & "</common:errorCode>")
-        response.AppendLine("<common:message>" & message & "</common:message>")
+        response.AppendLine("<common:message>" & System.Security.SecurityElement.Escape(message) & "</common:message>")
         response.AppendLine("</common:result>")
         response.AppendLine("</GeneralErrorResponse>")
         Return response.ToString
@@ -493,7 +493,7 @@ Public Class Utils
                                   .errorCode = request.GeneralException.errorCode,
                                   .message = request.GeneralException.message})
         Else
-            errorset.Add(New ErrorMessages With {.funcCode = request.GeneralError.result.funcCode,
+            errorset.Add(New ErrorMessages With {.funcCode = FunctionCodeType.ERROR,
                                   .errorCode = "",
                                   .message = "Hiba"})
 
@@ -511,7 +511,7 @@ Public Class Utils
             Dim response As New StringBuilder
 
             If header Then
-                response.AppendLine("funcCode" & delimiter & "errorCode" & delimiter & "message" & delimiter & "validationResultCode" & delimiter & "technicalMessage")
+                response.AppendLine("funcCode" & delimiter & "errorCode" & delimiter & "message" & delimiter & "validationResultCode" & delimiter & "technicalMessage" & delimiter & "validationErrorCode")
             End If
             For Each error_i As ErrorMessages In errorset
                 response.Append(System.Enum.GetName(GetType(FunctionCodeType), error_i.funcCode) & delimiter)
@@ -520,13 +520,14 @@ Public Class Utils
                 If Not String.IsNullOrEmpty(error_i.validationResult) Then
                     response.Append(System.Enum.GetName(GetType(BusinessResultCodeType), error_i.validationResultCode) & delimiter)
                 Else
-                    response.Append("")
+                    response.Append(delimiter)
                 End If
-                response.Append(error_i.validationMessage)
+                response.Append(error_i.validationMessage & delimiter)
                 response.AppendLine(error_i.validationErrorCode)
             Next
             Return response.ToString
         Catch ex As Exception
+            If ErrorHandling(unirequest, ex) Then Throw
             Return ""
         End Try
     End Function
@@ -656,13 +657,13 @@ Public Class Utils
 
             If isArray Then
 
-                Parms = Parms.Replace("[", "").Replace("]", "")
+                Parms = Parms.Replace("(", "").Replace(")", "")
                 If TypeOf result Is Array Then
                     Dim retval As Integer = -1
                     Int32.TryParse(Parms, retval)
                     result = CallMethod(result, "SetValue", Value, retval)
 
-                ElseIf TypeOf result Is Collections.ICollection Then
+                ElseIf TypeOf result Is Collections.ICollection AndAlso Not Int32.TryParse(Parms, Nothing) Then
                     If Parms.StartsWith("""") Then Parms = Parms.Trim(""""c)
                     result = CallMethod(result, "set_Item", Parms, Value)
                 Else
@@ -782,13 +783,13 @@ Public Class Utils
 
         If isArray Then
             ' Indexer case - get the item so we can peek at it
-            Parms = Parms.Replace("[", "(").Replace("]", ")")
+            Parms = Parms.Replace("(", "").Replace(")", "")
             If TypeOf result Is Array Then
                 Dim retval As Integer = -1
                 Int32.TryParse(Parms, retval)
                 result = CallMethod(result, "GetValue", retval)
 
-            ElseIf TypeOf result Is Collections.ICollection Then
+            ElseIf TypeOf result Is Collections.ICollection AndAlso Not Int32.TryParse(Parms, Nothing) Then
                 If Parms.StartsWith("""") Then Parms = Parms.Trim(""""c)
                 result = CallMethod(result, "get_Item", Parms)
             Else
@@ -842,6 +843,8 @@ Public Class Utils
             While Not pProcess.StandardOutput.EndOfStream
                 result = pProcess.StandardOutput.ReadToEnd()
             End While
+            pProcess.WaitForExit()
+            pProcess.Dispose()
             Return result
 
         Catch ex As Exception
@@ -971,7 +974,7 @@ Public Class Utils
     Public Shared Function FileSHA256(path As String) As String
         Dim result As String
         Using sha As SHA256 = SHA256.Create()
-            Dim fs As FileStream = DirectCast(GetFileStream(path), FileStream)
+            Dim fs As FileStream = File.OpenRead(path)
             fs.Position = 0
             Dim hash As Byte() = sha.ComputeHash(DirectCast(fs, Stream))
             result = Utils.BytesToASCIIString(hash).ToUpper

@@ -21,9 +21,11 @@ Public Class earDataSchemaValidator
             Dim schemaDir As String = System.IO.Path.GetDirectoryName(schemaPath)
             ' A missing or unreadable schema file throws and ends up in the Catch; schema compile
             ' problems go to Schema_ValidationEventHandler.
-            settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "earData.xsd")), AddressOf Schema_ValidationEventHandler))
-            settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "earBase.xsd")), AddressOf Schema_ValidationEventHandler))
-            settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "common.xsd")), AddressOf Schema_ValidationEventHandler))
+            Using earDataReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "earData.xsd")), earBaseReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "earBase.xsd")), commonReader As System.Xml.XmlReader = System.Xml.XmlReader.Create(System.IO.Path.Combine(schemaDir, "common.xsd"))
+                settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(earDataReader, AddressOf Schema_ValidationEventHandler))
+                settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(earBaseReader, AddressOf Schema_ValidationEventHandler))
+                settings.Schemas.Add(System.Xml.Schema.XmlSchema.Read(commonReader, AddressOf Schema_ValidationEventHandler))
+            End Using
             Dim str As System.IO.StringReader = New System.IO.StringReader(xml)
             Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(str, settings)
                 ' Validation happens only while reading, so the whole document must be read even

@@ -118,9 +118,9 @@ Public Class frmFileViewer
             'A node típusának megfelelően különböző formázásokat végzünk.
             Select Case tr.NodeType
                 Case XmlNodeType.XmlDeclaration
-                    rtfdata.Append("\cf2<")
-                    rtfdata.Append(tr.Value)
-                    rtfdata.AppendLine(">\par")
+                    rtfdata.Append("\cf2<?" & tr.Name & " ")
+                    rtfdata.Append(RtfText(tr.Value))
+                    rtfdata.AppendLine("?>\par")
                     'Elem kezdetén szükség esetén új bekezdést és tabulátorokat szúrunk be.
                 Case XmlNodeType.Element
                     If newelement Then rtfdata.Append("\par")
@@ -133,6 +133,7 @@ Public Class frmFileViewer
                     rtfdata.Append("\cf2<")
                     rtfdata.Append("\cf3")
                     rtfdata.Append(tr.Name)
+                    Dim isEmpty As Boolean = tr.IsEmptyElement
                     'Ha van attribútuma a cimkének, akkor végigmegyünk rajta, és hozzáadjuk.
                     If tr.AttributeCount > 0 Then
                         For i As Integer = 0 To tr.AttributeCount - 1
@@ -142,14 +143,21 @@ Public Class frmFileViewer
                             rtfdata.Append(" \cf2")
                             rtfdata.Append(" " & tr.Name)
                             rtfdata.Append("=\b")
-                            rtfdata.Append(" """ & tr.Value & """\b0 ")
+                            rtfdata.Append(" """ & RtfText(tr.Value) & """\b0 ")
                         Next
                     End If
-                    rtfdata.Append("\cf2>")
+                    ' An empty element (<a/>) gets no end node: it is closed here.
+                    If isEmpty Then
+                        tabs -= 1
+                        newelement = False
+                        rtfdata.AppendLine("\cf2/>\par")
+                    Else
+                        rtfdata.Append("\cf2>")
+                    End If
                     'Szöveges tartalom félkövéren.
                 Case XmlNodeType.Text
                     rtfdata.Append("\cf1\b ")
-                    rtfdata.Append(tr.Value)
+                    rtfdata.Append(RtfText(tr.Value))
                     rtfdata.Append("\b0 ")
                     withContent = True
                     'Elem végén csökkentjük a tabulátorok számát, és ha nem volt szöveg, tabulátorokkal behúzzuk a záró cimkét.
@@ -178,6 +186,13 @@ Public Class frmFileViewer
         rtb.Rtf = rtf.ToString()
 
     End Sub
+
+    ''' <summary>
+    ''' Text for the RTF: a backslash and the braces are RTF syntax, so each is escaped.
+    ''' </summary>
+    Private Shared Function RtfText(ByVal text As String) As String
+        Return text.Replace("\", "\\").Replace("{", "\{").Replace("}", "\}")
+    End Function
 
     Private Function PrettyXML(ByVal XMLString As String) As String
         Dim strWriter = New System.IO.StringWriter()

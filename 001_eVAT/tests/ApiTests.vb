@@ -9,7 +9,7 @@ Public Class ApiTests
     Private Const Common As String = "http://schemas.nav.gov.hu/NTCA/1.0/common"
 
     Public Sub New()
-        Utils.Initparams(New AppSettings())
+        Utils.Initparams(New AppSettings With {.tesztUsed = True})
     End Sub
 
     <Fact>
@@ -67,6 +67,7 @@ Public Class ApiTests
             {GetType(ManageDeclarationSubmissionResponse), {"<contentHash cryptoType=""SHA3-512"">AB</contentHash>", "contentHash.Value", "AB"}},
             {GetType(QueryDeclarationProcessingStatusResponse), {"<declarationProcessingStatus><declarationStatus><declarationStatusCode>FINISHED</declarationStatusCode><declarationStatusMessage>kész</declarationStatusMessage></declarationStatus></declarationProcessingStatus>", "declarationProcessingStatus.declarationStatus.declarationStatusMessage", "kész"}},
             {GetType(QueryCustomsDeclarationDigestResponse), {"<availablePage>3</availablePage><currentPage>2</currentPage>", "availablePage", "3"}},
+            {GetType(QueryCustomsDeclarationTaxCodeResponse), {"<declarationDigest><cdpsId>MA1</cdpsId></declarationDigest>", "declarationDigest.cdpsId", "MA1"}},
             {GetType(QueryDocumentListResponse), {"<queryId>Q1</queryId>", "queryId", "Q1"}},
             {GetType(QueryDocumentListResultResponse), {"<documentList><invoiceDigest><invoiceNumber>I1</invoiceNumber></invoiceDigest></documentList>", "documentList.invoiceDigest.Count", "1"}},
             {GetType(QueryDeclarationListResponse), {"<declarationList/>", "ItemsElementName.Length", "1"}},
@@ -83,6 +84,32 @@ Public Class ApiTests
     End Sub
 
     <Fact>
+    Public Sub WithoutTheTestSettingRequestsGoToTheProductionServer()
+        ' A proxy on this machine takes each request and answers none, so nothing leaves it.
+        Dim proxy As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        proxy.Start()
+        Utils.Initparams(New AppSettings With {.t_server = "http://teszt.invalid/v1/", .proxyUsed = 1, .Timeout = 20000,
+                                               .proxy = "http://127.0.0.1:" & CType(proxy.LocalEndpoint, IPEndPoint).Port & "/"})
+        Dim seen As New List(Of String)
+        Dim server = Threading.Tasks.Task.Run(
+            Sub()
+                For i As Integer = 1 To 2
+                    Using client = proxy.AcceptTcpClient(), reader As New StreamReader(client.GetStream())
+                        seen.Add(reader.ReadLine())
+                    End Using
+                Next
+            End Sub)
+        Dim query As New QueryTaxCodeCatalogRequest
+        query.Send(query.GenXML())
+        Dim part As New ManageDeclarationPartitionRequest With {.declarationUploadId = "U1", .partition = "1", .CompressedDeclaration = {1}}
+        part.SendMultipart(part.GenXML("ManageDeclarationPartitionRequest"), {1})
+        server.Wait()
+        proxy.Stop()
+        Assert.Equal({"CONNECT api.eafa.nav.gov.hu:443 HTTP/1.1", "CONNECT api.eafa.nav.gov.hu:443 HTTP/1.1"}, seen)
+        Assert.False(Utils.tesztUsed)
+    End Sub
+
+    <Fact>
     Public Sub ErrorListReadsServerAndLocalErrorReplies()
         Dim request As New QueryTaxCodeCatalogRequest
         request.errorresponse = "<GeneralErrorResponse xmlns=""" & Api & """ xmlns:common=""" & Common & """>" &
@@ -90,16 +117,19 @@ Public Class ApiTests
             "<technicalValidationMessages><common:validationResultCode>ERROR</common:validationResultCode><common:validationErrorCode>E1</common:validationErrorCode><common:message>Hiányzó elem</common:message></technicalValidationMessages>" &
             "<technicalValidationMessages><common:validationResultCode>ERROR</common:validationResultCode><common:validationErrorCode>E2</common:validationErrorCode><common:message>Rossz dátum</common:message></technicalValidationMessages>" &
             "</GeneralErrorResponse>"
-        Assert.Equal({"funcCode;errorCode;message;validationResultCode;technicalMessage",
-                      "ERROR;INVALID_REQUEST;Hibás kérés;ERROR;Hiányzó elemE1",
-                      "ERROR;INVALID_REQUEST;Hibás kérés;ERROR;Rossz dátumE2", ""},
+        Assert.Equal({"funcCode;errorCode;message;validationResultCode;technicalMessage;validationErrorCode",
+                      "ERROR;INVALID_REQUEST;Hibás kérés;ERROR;Hiányzó elem;E1",
+                      "ERROR;INVALID_REQUEST;Hibás kérés;ERROR;Rossz dátum;E2", ""},
                      Utils.writeErrorMessagesDelimited(request).Split({vbCrLf, vbLf}, StringSplitOptions.None))
 
         request.errorresponse = Utils.GenerateGeneralErrorXML("ConnectFailure", "Connection refused")
-        Assert.Equal("ERROR;ConnectFailure;Connection refused;" & Environment.NewLine, Utils.writeErrorMessagesDelimited(request, False))
+        Assert.Equal("ERROR;ConnectFailure;Connection refused;;;" & Environment.NewLine, Utils.writeErrorMessagesDelimited(request, False))
 
         request.errorresponse = "<html>502 Bad Gateway</html>"
         Dim errors = Utils.writeErrorMessagesArray(request)
         Assert.Equal("PROGRAM_ERROR", errors.Single().errorCode)
+
+        request.errorresponse = Nothing
+        Assert.Equal("Hiba", Utils.writeErrorMessagesArray(request).Single().message)
     End Sub
 End Class

@@ -94,6 +94,16 @@ Public Class LibraryTests
         Assert.Equal("ABC", Utils.GetPropertyEx(upload, "contentHash.Value"))
         Utils.SetUTCProperty(upload, "header.timestamp", #2025-10-01 12:00:00#)
         Assert.Equal(DateTimeKind.Utc, upload.header.timestamp.Kind)
+
+        Dim reply As New QueryInvoiceTaxCodeResponseType With {.taxCodeInformation = New List(Of TaxCodeInformationType) From {New TaxCodeInformationType, New TaxCodeInformationType}}
+        Utils.SetPropertyEx(reply, "taxCodeInformation(1).standardTaxCode", "T2")
+        Assert.Equal("T2", reply.taxCodeInformation(1).standardTaxCode)
+        Assert.Equal("T2", Utils.GetPropertyEx(reply, "taxCodeInformation(1).standardTaxCode"))
+        Utils.SetPropertyEx(reply, "taxCodeInformation(0)", reply.taxCodeInformation(1))
+        Assert.Same(reply.taxCodeInformation(1), reply.taxCodeInformation(0))
+        Dim list As New QueryDeclarationListResponseType With {.ItemsElementName = {ItemsChoiceType.declarationList, ItemsChoiceType.declarationList}}
+        Utils.SetPropertyEx(list, "ItemsElementName(1)", ItemsChoiceType.statementList)
+        Assert.Equal(ItemsChoiceType.statementList, Utils.GetPropertyEx(list, "ItemsElementName(1)"))
     End Sub
 
     <Fact>

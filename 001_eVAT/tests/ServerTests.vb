@@ -48,7 +48,7 @@ Public Class ServerTests
         Dim request As New QueryAttachmentListRequest
         request.Send(request.GenXML())
         Assert.Equal("", request.response)
-        Assert.Equal("ERROR;INVALID_SECURITY_USER;Hibás felhasználónév vagy jelszó;", Utils.writeErrorMessagesDelimited(request, False).Trim())
+        Assert.Equal("ERROR;INVALID_SECURITY_USER;Hibás felhasználónév vagy jelszó;;;", Utils.writeErrorMessagesDelimited(request, False).Trim())
     End Sub
 
     <Fact>
