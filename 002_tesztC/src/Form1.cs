@@ -248,8 +248,8 @@ namespace teszt_C
             ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlFile, SHA3.SHA3Bitsize.SHA512);
             ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
             ((earAPI.ManageDeclarationUploadRequestType)request).xsdVersion = "eardata_2.0";
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = Convert.ToDateTime("2025-10-01");
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = Convert.ToDateTime("2025-10-31");
+            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = tolDateTimePicker.Value;
+            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = igDateTimePicker.Value;
             var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
@@ -478,10 +478,10 @@ namespace teszt_C
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
                 RichTextBox2.Text = xmlres.ToString();
-                earAPI.QueryDeclarationProcessingStatusResponse mResponse;
-                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationProcessingStatusResponse));
+                earAPI.QueryCustomsDeclarationTaxCodeResponse mResponse;
+                var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryCustomsDeclarationTaxCodeResponse));
                 using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
-                    mResponse = (earAPI.QueryDeclarationProcessingStatusResponse)serializer.Deserialize(reader);
+                    mResponse = (earAPI.QueryCustomsDeclarationTaxCodeResponse)serializer.Deserialize(reader);
             }
             else
             {
@@ -573,6 +573,7 @@ namespace teszt_C
 
                 fw.szoveg = xmlRes;
                 fw.ShowDialog();
+                fw.Dispose();
             }
             else
             {

@@ -97,10 +97,11 @@ namespace teszt_C.Tests
             var shown = new List<string>();
             WithForm(StandInSettings(), form =>
             {
-                Find<TextBox>(form, "xmlFileTextBox").Text = DeclarationFile(DeclarationXml().Replace(">1</version>", ">VP-Árvíztűrő-1</version>"));
+                Find<TextBox>(form, "xmlFileTextBox").Text = DeclarationFile(DeclarationXml().Replace(">1</version>", ">VP-Árvíztűrő-1 {C:\\bevallas}</version><navCorrection/>"));
                 ClickAndAnswer(form, "XMLButton", CloseViewer(shown));
                 Assert.Contains("declarationPeriodStart", shown.Single());
-                Assert.Contains("VP-Árvíztűrő-1", shown.Single());
+                Assert.Contains("VP-Árvíztűrő-1 {C:\\bevallas}", shown.Single());
+                Assert.Contains("\t\t<navCorrection/>\n\t\t<declarationMethod", shown.Single());
             });
         }
 
@@ -160,8 +161,10 @@ namespace teszt_C.Tests
         {
             WithForm(StandInSettings(), form =>
             {
-                Find<TextBox>(form, "xmlFileTextBox").Text = DeclarationFile();
+                ClickAndAnswer(form, "Button1", ChooseFile(DeclarationFile(DeclarationXml().Replace("2025-10-01", "2025-09-01").Replace("2025-10-31", "2025-09-30"))), CloseMessage(new List<string>()));
                 Click(form, "manageDeclarationUploadButton");
+                Assert.Contains("<requestPeriodStart>2025-09-01</requestPeriodStart>", Text(form, "RichTextBox1"));
+                Assert.Contains("<requestPeriodEnd>2025-09-30</requestPeriodEnd>", Text(form, "RichTextBox1"));
                 var first = Text(form, "declarationIDTextBox");
                 Click(form, "manageDeclarationUploadButton");
                 Assert.Equal(first, Text(form, "cancelIDTextBox"));

@@ -228,8 +228,8 @@ Public Class Form1
         request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
         request.xsdVersion = "eardata_2.0"
 
-        request.requestPeriodStart = "2025-10-01" ' Kérési időszak kezdete
-        request.requestPeriodEnd = "2025-10-31"  ' Kérési időszak vége
+        request.requestPeriodStart = tolDateTimePicker.Value ' Kérési időszak kezdete
+        request.requestPeriodEnd = igDateTimePicker.Value  ' Kérési időszak vége
 
         Dim requestXML As String = request.GenXML()
 
@@ -594,10 +594,10 @@ Public Class Form1
             RichTextBox2.Text = responseXMLBuilder.ToString
 
             ' C) StringReader a válasz stringhez
-            Dim serializer As New XmlSerializer(GetType(QueryDeclarationProcessingStatusResponse))
-            Dim response As QueryDeclarationProcessingStatusResponse
+            Dim serializer As New XmlSerializer(GetType(QueryCustomsDeclarationTaxCodeResponse))
+            Dim response As QueryCustomsDeclarationTaxCodeResponse
             Using reader As TextReader = New StringReader(request.response)
-                response = DirectCast(serializer.Deserialize(reader), QueryDeclarationProcessingStatusResponse)
+                response = DirectCast(serializer.Deserialize(reader), QueryCustomsDeclarationTaxCodeResponse)
             End Using
 
         Else
@@ -723,6 +723,7 @@ Public Class Form1
             Dim ablak As New frmFileViewer
             ablak.szoveg = xmlContent
             ablak.ShowDialog()
+            ablak.Dispose()
 
         Else
 
@@ -1189,6 +1190,7 @@ Public Class Form1
         ablak.XMLencoding = Encoding.UTF8
         ablak.XMLString = xmlContent
         ablak.ShowDialog()
+        ablak.Dispose()
 
     End Sub
 

@@ -84,11 +84,12 @@ Public Class FormTests
         WithForm(StandInSettings(),
                  Sub(form)
                      Dim file As String = DeclarationFile()
-                     IO.File.WriteAllText(file, TestDeclaration.Xml().Replace(">1</version>", ">VP-Árvíztűrő-1</version>"))
+                     IO.File.WriteAllText(file, TestDeclaration.Xml().Replace(">1</version>", ">VP-Árvíztűrő-1 {C:\bevallas}</version><navCorrection/>"))
                      Find(Of TextBox)(form, "xmlFileTextBox").Text = file
                      ClickAndAnswer(form, "XMLButton", CloseViewer(shown))
                      Assert.Contains("declarationPeriodStart", shown.Single())
-                     Assert.Contains("VP-Árvíztűrő-1", shown.Single())
+                     Assert.Contains("VP-Árvíztűrő-1 {C:\bevallas}", shown.Single())
+                     Assert.Contains(vbTab & vbTab & "<navCorrection/>" & vbLf & vbTab & vbTab & "<declarationMethod", shown.Single())
                  End Sub)
     End Sub
 
@@ -142,8 +143,12 @@ Public Class FormTests
     Public Sub DeclarationUploadIsAnnouncedAndKeptInState()
         WithForm(StandInSettings(),
                  Sub(form)
-                     Find(Of TextBox)(form, "xmlFileTextBox").Text = DeclarationFile()
+                     Dim file As String = DeclarationFile()
+                     IO.File.WriteAllText(file, TestDeclaration.Xml().Replace("2025-10-01", "2025-09-01").Replace("2025-10-31", "2025-09-30"))
+                     ClickAndAnswer(form, "Button1", ChooseFile(file), CloseMessage(New List(Of String)))
                      Click(form, "manageDeclarationUploadButton")
+                     Assert.Contains("<requestPeriodStart>2025-09-01</requestPeriodStart>", Text(form, "RichTextBox1"))
+                     Assert.Contains("<requestPeriodEnd>2025-09-30</requestPeriodEnd>", Text(form, "RichTextBox1"))
                      Dim first As String = Text(form, "declarationIDTextBox")
                      Click(form, "manageDeclarationUploadButton")
                      Assert.Equal(first, Text(form, "cancelIDTextBox"))

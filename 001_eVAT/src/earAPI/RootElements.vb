@@ -252,6 +252,16 @@ End Class
  System.ComponentModel.DesignerCategoryAttribute("code"), _
  System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://schemas.nav.gov.hu/EAR/2.0/api"), _
  System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable:=False)> _
+Public Class QueryCustomsDeclarationTaxCodeResponse
+    Inherits QueryCustomsDeclarationTaxCodeResponseType
+End Class
+
+<System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9340.0"), _
+ System.SerializableAttribute(), _
+ System.Diagnostics.DebuggerStepThroughAttribute(), _
+ System.ComponentModel.DesignerCategoryAttribute("code"), _
+ System.Xml.Serialization.XmlTypeAttribute(AnonymousType:=True, [Namespace]:="http://schemas.nav.gov.hu/EAR/2.0/api"), _
+ System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable:=False)> _
 Public Class QueryDocumentListResponse
     Inherits QueryDocumentListResponseType
 End Class
