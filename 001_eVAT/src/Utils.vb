@@ -50,6 +50,10 @@ Public Class Utils
             My.Settings.OnlineSzamlaSettings.tesztWarning = value
         End Set
     End Property
+    ''' <summary>
+    ''' The production server, used by Send and SendMultipart when tesztUsed is off.
+    ''' </summary>
+    Private Const productionServer As String = "https://api.eafa.nav.gov.hu/analyticsService/v1/"
     Public Shared Property tesztUsed As Boolean
         Get
             Return My.Settings.OnlineSzamlaSettings.tesztUsed
@@ -75,7 +79,7 @@ Public Class Utils
             If tesztUsed Then
                 szamlaServer = My.Settings.OnlineSzamlaSettings.t_server
             Else
-                szamlaServer = "https://api.eafa.nav.gov.hu/analyticsService/v1/"
+                szamlaServer = productionServer
             End If
             Dim callUrl = szamlaServer + e.uri
 
@@ -173,7 +177,7 @@ Public Class Utils
             If tesztUsed Then
                 szamlaServer = My.Settings.OnlineSzamlaSettings.t_server
             Else
-                szamlaServer = "https://api.eafa.nav.gov.hu/analyticsService/v1/"
+                szamlaServer = productionServer
             End If
             Dim callUrl As String = szamlaServer & e.uri
 
