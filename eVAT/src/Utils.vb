@@ -63,8 +63,8 @@ Public Class Utils
         End Set
     End Property
 
-    Public Shared Function ValidateServerCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors__1 As SslPolicyErrors) As Boolean
-        If (sslPolicyErrors__1 = 0) Then
+    Public Shared Function ValidateServerCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
+        If (sslPolicyErrors = 0) Then
             Return True
         Else
             Return False
@@ -122,8 +122,6 @@ Public Class Utils
                         Using ms As New MemoryStream()
                             response.GetResponseStream().CopyTo(ms)
                             Dim rawBytes As Byte() = ms.ToArray()
-
-                            Dim debugText As String = System.Text.Encoding.ASCII.GetString(rawBytes, 0, Math.Min(500, rawBytes.Length))
 
                             Dim boundary As String = response.ContentType.Substring(response.ContentType.IndexOf("boundary=") + 9).Trim(""""c)
 
@@ -334,27 +332,23 @@ Public Class Utils
         End With
     End Sub
     Public Shared Sub SetUser(user As UserHeaderType, header As BasicHeaderType)
-        Dim passw() As Byte = Nothing
         With user
             .login = Utils.login
             .taxNumber = Utils.taxNumber
 
-            Dim cr As New CryptoType
-            cr.cryptoType = "SHA-512"
-            cr.Value = Utils.BytesToASCIIString((New SHA512Managed).ComputeHash(System.Text.Encoding.ASCII.GetBytes(Utils.password))).ToUpper
+            Dim passwordHash As New CryptoType
+            passwordHash.cryptoType = "SHA-512"
+            passwordHash.Value = Utils.BytesToASCIIString((New SHA512Managed).ComputeHash(System.Text.Encoding.ASCII.GetBytes(Utils.password))).ToUpper
 
 
-            .passwordHash = cr
+            .passwordHash = passwordHash
             Dim message As String = header.requestId & utcDate.ToString("yyyyMMddHHmmss") & signKey
 
+            Dim signature As New CryptoType
+            signature.cryptoType = "SHA3-512"
+            signature.Value = SHA3.SHA3.CalculateSHA3(message, SHA3.SHA3Bitsize.SHA512)
 
-            passw = System.Text.Encoding.ASCII.GetBytes(header.requestId & utcDate.ToString("yyyyMMddHHmmss") & signKey)
-
-            Dim cr2 As New CryptoType
-            cr2.cryptoType = "SHA3-512"
-            cr2.Value = SHA3.SHA3.CalculateSHA3(message, SHA3.SHA3Bitsize.SHA512)
-
-            .requestSignature = cr2
+            .requestSignature = signature
 
         End With
     End Sub
@@ -377,7 +371,6 @@ Public Class Utils
     Public Shared Function AES_Decrypt(input As String, pass As String) As String
 
         Dim AES As New System.Security.Cryptography.RijndaelManaged
-        Dim Hash_MD5 As New System.Security.Cryptography.MD5CryptoServiceProvider
         Dim DecryptedString As String = ""
 
         Try
@@ -385,9 +378,9 @@ Public Class Utils
             AES.Mode = CipherMode.ECB
             AES.Padding = PaddingMode.PKCS7
             AES.GenerateIV()
-            Dim DESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
+            Dim decryptor As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
             Dim Buffer As Byte() = Convert.FromBase64String(input)
-            DecryptedString = System.Text.Encoding.ASCII.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+            DecryptedString = System.Text.Encoding.ASCII.GetString(decryptor.TransformFinalBlock(Buffer, 0, Buffer.Length))
             Return DecryptedString
         Catch Ex As Exception
             Throw Ex
@@ -421,8 +414,7 @@ Public Class Utils
     Public Shared Function Aes128Decrypt(ByVal encryptedText As Byte(), ByVal key As String) As String
         Dim plainText As String
         Try
-            Dim cipherBytes = encryptedText
-            plainText = Encoding.UTF8.GetString(AESDecrypt(cipherBytes, GetRijndaelManaged(key)))
+            plainText = Encoding.UTF8.GetString(AESDecrypt(encryptedText, GetRijndaelManaged(key)))
         Catch exception As CryptographicException
             Throw New ApplicationException("Rossz Exchange kulcs vagy token!" & vbCrLf & "Hiba:" & exception.Message)
         End Try
@@ -439,7 +431,7 @@ Public Class Utils
             temp = i
             For j As Integer = 8 To 1 Step -1
                 If (temp And 1) = 1 Then
-                    temp = CUInt((temp >> 1) Xor poly)
+                    temp = (temp >> 1) Xor poly
                 Else
                     temp >>= 1
                 End If
@@ -449,7 +441,7 @@ Public Class Utils
         Dim crc As UInt32 = &HFFFFFFFFUI
         For i As Integer = 0 To bytes.Length - 1
             Dim index As Byte = CByte((crc And &HFF) Xor bytes(i))
-            crc = CUInt(((crc >> 8) Xor table(CInt(index))))
+            crc = (crc >> 8) Xor table(index)
         Next
         Return Not crc
     End Function
@@ -468,8 +460,7 @@ Public Class Utils
         Return response.ToString
     End Function
 
-    Public Shared Function writeErrorMessages(unirequest As Object) As List(Of ErrorMessages)
-        Dim request As Object = unirequest
+    Public Shared Function writeErrorMessages(request As Object) As List(Of ErrorMessages)
         Dim errorset As New List(Of ErrorMessages)
         Dim validations As TechnicalValidationResultType() = Nothing
         If request.GeneralError IsNot Nothing Then
@@ -504,14 +495,13 @@ Public Class Utils
         End If
         Return errorset
     End Function
-    Public Shared Function writeErrorMessagesArray(unirequest As Object) As ErrorMessages()
-        Return writeErrorMessages(unirequest).ToArray
+    Public Shared Function writeErrorMessagesArray(request As Object) As ErrorMessages()
+        Return writeErrorMessages(request).ToArray
     End Function
 
-    Public Shared Function writeErrorMessagesDelimited(unirequest As Object, Optional header As Boolean = True, Optional delimiter As String = ";") As String
+    Public Shared Function writeErrorMessagesDelimited(request As Object, Optional header As Boolean = True, Optional delimiter As String = ";") As String
         Try
-            Dim errorset As New List(Of ErrorMessages)
-            errorset = writeErrorMessages(unirequest)
+            Dim errorset As List(Of ErrorMessages) = writeErrorMessages(request)
             Dim response As New StringBuilder
 
             If header Then
@@ -531,7 +521,7 @@ Public Class Utils
             Next
             Return response.ToString
         Catch ex As Exception
-            If ErrorHandling(unirequest, ex) Then Throw
+            If ErrorHandling(request, ex) Then Throw
             Return ""
         End Try
     End Function
@@ -556,17 +546,16 @@ Public Class Utils
         Return Nothing
     End Function
     Public Shared Function GetPropertyEx(Parent As Object, [Property] As String)
-        Dim _Type As Type = Parent.GetType
         ' see if the item is a Collection
-        Dim tokens As Integer = [Property].IndexOf(".")
+        Dim dotIndex As Integer = [Property].IndexOf(".")
 
         Dim result As Object
         ' We're not at the end 
-        If tokens >= 0 Then
-            Dim Token As String = [Property].Substring(0, tokens)
-            Dim [then] As String = [Property].Substring(tokens + 1)
+        If dotIndex >= 0 Then
+            Dim Token As String = [Property].Substring(0, dotIndex)
+            Dim rest As String = [Property].Substring(dotIndex + 1)
             Dim subobj As Object = GetPropertyInternal(Parent, Token)
-            result = GetPropertyEx(subobj, [then])
+            result = GetPropertyEx(subobj, rest)
         Else
             ' *** Work the object's property
             result = GetPropertyInternal(Parent, [Property])
@@ -576,13 +565,12 @@ Public Class Utils
     End Function
 
     Public Shared Function SetPropertyEx(parent As Object, [property] As String, value As Object, Optional create As Boolean = False)
-        Dim _Type As Type = parent.GetType
 
         ' see if the item is a Collection
-        Dim tokens As Integer = [property].IndexOf(".")
+        Dim dotIndex As Integer = [property].IndexOf(".")
 
         ' We're not at the end 
-        If tokens < 0 Then
+        If dotIndex < 0 Then
             SetPropertyInternal(parent, [property], value)
             If parent.[GetType]().GetProperty([property] + "Specified") IsNot Nothing Then
                 SetPropertyInternal(parent, [property] + "Specified", True)
@@ -590,10 +578,10 @@ Public Class Utils
             Return Nothing
         Else
             ' Step into the sub-properties
-            Dim Token As String = [property].Substring(0, tokens)
-            Dim [then] As String = [property].Substring(tokens + 1)
+            Dim Token As String = [property].Substring(0, dotIndex)
+            Dim rest As String = [property].Substring(dotIndex + 1)
             Dim subobj As Object = GetPropertyInternal(parent, Token, create)
-            SetPropertyEx(subobj, [then], value, create)
+            SetPropertyEx(subobj, rest, value, create)
             Return Nothing
         End If
     End Function
@@ -663,18 +651,18 @@ Public Class Utils
 
                 Parms = Parms.Replace("(", "").Replace(")", "")
                 If TypeOf result Is Array Then
-                    Dim retval As Integer = -1
-                    Int32.TryParse(Parms, retval)
-                    result = CallMethod(result, "SetValue", Value, retval)
+                    Dim index As Integer = -1
+                    Int32.TryParse(Parms, index)
+                    result = CallMethod(result, "SetValue", Value, index)
 
                 ElseIf TypeOf result Is Collections.ICollection AndAlso Not Int32.TryParse(Parms, Nothing) Then
                     If Parms.StartsWith("""") Then Parms = Parms.Trim(""""c)
                     result = CallMethod(result, "set_Item", Parms, Value)
                 Else
 
-                    Dim retval As Integer = -1
-                    Int32.TryParse(Parms, retval)
-                    result = CallMethod(result, "set_Item", retval, Value)
+                    Dim index As Integer = -1
+                    Int32.TryParse(Parms, index)
+                    result = CallMethod(result, "set_Item", index, Value)
                 End If
 
             End If
@@ -754,8 +742,8 @@ Public Class Utils
         End If
         Dim TypeName As String = String.Empty
         Dim member As MemberInfo
-        If Parent.[GetType]().GetMember(Name, BindingFlags.IgnoreCase Or BindingFlags.Instance Or BindingFlags.[Static] Or BindingFlags.[Public] Or BindingFlags.NonPublic).Length > 0 Then
-            member = Parent.[GetType]().GetMember(Name, BindingFlags.IgnoreCase Or BindingFlags.Instance Or BindingFlags.[Static] Or BindingFlags.[Public] Or BindingFlags.NonPublic)(0)
+        If Parent.[GetType]().GetMember(Name, MemberAccess).Length > 0 Then
+            member = Parent.[GetType]().GetMember(Name, MemberAccess)(0)
         End If
 
 
@@ -789,18 +777,18 @@ Public Class Utils
             ' Indexer case - get the item so we can peek at it
             Parms = Parms.Replace("(", "").Replace(")", "")
             If TypeOf result Is Array Then
-                Dim retval As Integer = -1
-                Int32.TryParse(Parms, retval)
-                result = CallMethod(result, "GetValue", retval)
+                Dim index As Integer = -1
+                Int32.TryParse(Parms, index)
+                result = CallMethod(result, "GetValue", index)
 
             ElseIf TypeOf result Is Collections.ICollection AndAlso Not Int32.TryParse(Parms, Nothing) Then
                 If Parms.StartsWith("""") Then Parms = Parms.Trim(""""c)
                 result = CallMethod(result, "get_Item", Parms)
             Else
 
-                Dim retval As Integer = -1
-                Int32.TryParse(Parms, retval)
-                result = CallMethod(result, "get_Item", retval)
+                Dim index As Integer = -1
+                Int32.TryParse(Parms, index)
+                result = CallMethod(result, "get_Item", index)
             End If
         End If
 
@@ -928,7 +916,6 @@ Public Class Utils
 
     End Sub
     Public Shared Sub Initparams(UserSettings As AppSettings)
-        My.Settings.OnlineSzamlaSettings = New AppSettings()
         My.Settings.OnlineSzamlaSettings = UserSettings
     End Sub
     Public Shared Sub Initparams(SettingsFile As String)
@@ -980,7 +967,7 @@ Public Class Utils
         Using sha As SHA256 = SHA256.Create()
             Dim fs As FileStream = File.OpenRead(path)
             fs.Position = 0
-            Dim hash As Byte() = sha.ComputeHash(DirectCast(fs, Stream))
+            Dim hash As Byte() = sha.ComputeHash(fs)
             result = Utils.BytesToASCIIString(hash).ToUpper
             fs.Close()
         End Using
@@ -1104,8 +1091,7 @@ Public Class Utils
     End Function
     ' Keresés bájt tömbben
     Private Shared Function IndexOfBytes(source As Byte(), pattern As Byte(), startIndex As Integer) As Integer
-        Dim searchLimit As Integer = startIndex
-        For position As Integer = searchLimit To source.Length - pattern.Length
+        For position As Integer = startIndex To source.Length - pattern.Length
             Dim found As Boolean = True
             For i As Integer = 0 To pattern.Length - 1
                 If source(position + i) <> pattern(i) Then
