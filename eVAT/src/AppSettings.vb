@@ -20,7 +20,6 @@ Imports System.IO
     Public Function Load(ByVal SettingsFile As String) As AppSettings
         Dim oSerializer As New Xml.Serialization.XmlSerializer(GetType(AppSettings))
         Dim oReader As TextReader
-        Dim strConfig As String = Nothing
         Try
             Dim TempFile As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location) & "\" & SettingsFile
             If SettingsFile.StartsWith("\\") Or SettingsFile.StartsWith("/") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
@@ -82,7 +81,6 @@ Imports System.IO
 
             Dim oWriter As New StringWriterWithEncoding(System.Text.Encoding.UTF8)
             oSerializer.Serialize(oWriter, Me)
-            Dim strConfig As String = Nothing
             Dim TempFile As String = IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly().Location) & "\" & SettingsFile
             If SettingsFile.StartsWith("\\") Or SettingsFile.StartsWith("/") Or SettingsFile.Contains(":") Then TempFile = SettingsFile
             Dim writer As New StreamWriter(TempFile)
@@ -186,9 +184,7 @@ Imports System.IO
         End Function
         Public Overrides Function GetStandardValues(ByVal context As ITypeDescriptorContext) As TypeConverter.StandardValuesCollection
             Dim val() As Boolean = {True, False}
-            Dim cv As StandardValuesCollection
-            cv = New StandardValuesCollection(val)
-            Return cv
+            Return New StandardValuesCollection(val)
         End Function
     End Class
     Public Class dropdownconverter : Inherits TypeConverter
@@ -227,7 +223,6 @@ Imports System.IO
                         If context IsNot Nothing Then
                             If context.PropertyDescriptor.Name.ToUpper = "NPSZAMLA" Then Return npszamla((value - 1))
                             If context.PropertyDescriptor.Name.ToUpper = "SOFTWAREOPERATION" Then Return npSOT(value)
-                            Dim npertek As String = String.Empty
                             Select Case value
                                 Case 1 : Return "Alapértelmezett"
                                 Case 2 : Return "Dedikált"
@@ -248,7 +243,6 @@ Imports System.IO
                 ElseIf context.PropertyDescriptor.Name.ToUpper = "SOFTWAREOPERATION" Then
                     Return Array.IndexOf(npSOT, value)
                 Else
-                    Dim ertek As Integer = 0
                     Select Case value.ToString.ToLower
                         Case "alapértelmezett" : Return 1
                         Case "dedikált" : Return 2
@@ -388,7 +382,7 @@ Public Class RangeAttribute : Inherits Attribute
     Protected mailCCfield As String = String.Empty
     Protected mailBCCfield As String = String.Empty
     Protected mailSubjectfield As String = String.Empty
-    Protected mailBodyfied As String = String.Empty
+    Protected mailBodyfield As String = String.Empty
     Protected smtpHostfield As String = String.Empty
     Protected smtpPortfield As String = String.Empty
     Protected smtpAccountfield As String = String.Empty
@@ -757,10 +751,10 @@ Public Class RangeAttribute : Inherits Attribute
     <Category("Levélküldés")>
     Public Property mailBody As String
         Get
-            Return mailBodyfied
+            Return mailBodyfield
         End Get
         Set(value As String)
-            mailBodyfied = value
+            mailBodyfield = value
         End Set
     End Property
     <DisplayName("SMTP host")>

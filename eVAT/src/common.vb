@@ -63,9 +63,9 @@ End Class
 Public Class ErrorHandlingEventArgs
     Private _Exception As System.Exception
     Private _NeedThrow As Boolean
-    Public Sub New(ByVal SaveExceptionArg As System.Exception, ByVal NeedThrow As Boolean)
+    Public Sub New(ByVal ex As System.Exception, ByVal NeedThrow As Boolean)
         _NeedThrow = NeedThrow
-        _Exception = SaveExceptionArg
+        _Exception = ex
     End Sub
     Public ReadOnly Property Exception() As System.Exception
         Get

@@ -59,10 +59,9 @@ Public Class frmFileViewer
     End Sub
 
     Private Sub ShowXML(ByVal myString As String)
-        Dim textEncoding As System.Text.Encoding = _encoding
-        Dim byteArray As Byte() = textEncoding.GetBytes(myString)
-        Dim stream1 As New MemoryStream(byteArray)
-        XML2Rtb(stream1, RichTextBox1)
+        Dim byteArray As Byte() = _encoding.GetBytes(myString)
+        Dim ms As New MemoryStream(byteArray)
+        XML2Rtb(ms, RichTextBox1)
     End Sub
 
     Private Sub ShowText(ByVal myString As String)
