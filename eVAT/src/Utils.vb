@@ -64,7 +64,7 @@ Public Class Utils
     End Property
 
     Public Shared Function ValidateServerCertificate(ByVal sender As Object, ByVal certificate As X509Certificate, ByVal chain As X509Chain, ByVal sslPolicyErrors As SslPolicyErrors) As Boolean
-        If (sslPolicyErrors = 0) Then
+        If (sslPolicyErrors = SslPolicyErrors.None) Then
             Return True
         Else
             Return False
@@ -142,7 +142,7 @@ Public Class Utils
                 Case WebExceptionStatus.ProtocolError
                     Dim status As HttpStatusCode = DirectCast(ex.Response, HttpWebResponse).StatusCode
                     Select Case status
-                        Case 400, 401, 500
+                        Case HttpStatusCode.BadRequest, HttpStatusCode.Unauthorized, HttpStatusCode.InternalServerError
                             Dim responseStream As Stream = ex.Response.GetResponseStream()
                             Dim responseStreamReader As New StreamReader(responseStream)
                             e.errorresponse = responseStreamReader.ReadToEnd
