@@ -151,37 +151,37 @@ namespace teszt_C
             byte[] attachmentData = System.IO.File.ReadAllBytes(attachmentTextBox.Text);
             earAPI.ManageAttachmentUploadRequest request = new earAPI.ManageAttachmentUploadRequest();
             var fileExtesion = System.IO.Path.GetExtension(attachmentTextBox.Text).ToLower();
-            ((earAPI.ManageAttachmentUploadRequestType)request).fileName = System.IO.Path.GetFileNameWithoutExtension(attachmentTextBox.Text);
+            request.fileName = System.IO.Path.GetFileNameWithoutExtension(attachmentTextBox.Text);
             if (fileExtesion == ".pdf")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.PDF;
+                request.fileExtension = earAPI.FileExtensionType.PDF;
             if (fileExtesion == ".jpg" || fileExtesion == ".jpeg")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.JPEG;
+                request.fileExtension = earAPI.FileExtensionType.JPEG;
             if (fileExtesion == ".png")
-                ((earAPI.ManageAttachmentUploadRequestType)request).fileExtension = earAPI.FileExtensionType.PNG;
-            ((earAPI.ManageAttachmentUploadRequestType)request).contentHash = new earAPI.CryptoType();
+                request.fileExtension = earAPI.FileExtensionType.PNG;
+            request.contentHash = new earAPI.CryptoType();
 
-            ((earAPI.ManageAttachmentUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
-            ((earAPI.ManageAttachmentUploadRequestType)request).contentHash.Value = SHA3.SHA3.CalculateSHA3(attachmentData, SHA3.SHA3Bitsize.SHA512);
+            request.contentHash.cryptoType = "SHA3-512";
+            request.contentHash.Value = SHA3.SHA3.CalculateSHA3(attachmentData, SHA3.SHA3Bitsize.SHA512);
             request.AttachmentData = attachmentData;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML("ManageAttachmentUploadRequest");
+            var xml = request.GenXML("ManageAttachmentUploadRequest");
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).SendMultipart(xml, attachmentData, ((earAPI.ManageAttachmentUploadRequestType)request).fileName);
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.SendMultipart(xml, attachmentData, request.fileName);
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.ManageAttachmentUploadResponse response;
                 var manageAttachmentUploadResponseXmlRootAttribute = new System.Xml.Serialization.XmlRootAttribute() { ElementName = "ManageAttachmentUploadResponse", Namespace = "http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable = false };
                 System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageAttachmentUploadResponse), manageAttachmentUploadResponseXmlRootAttribute);
 
-                using (System.IO.StringReader sr = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.StringReader sr = new System.IO.StringReader(request.response))
                     response = (earAPI.ManageAttachmentUploadResponse)serializer.Deserialize(sr);
-                claimCheckIDTextBox.Text = ((earAPI.ManageAttachmentUploadResponseType)response).claimCheckId;
+                claimCheckIDTextBox.Text = response.claimCheckId;
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -189,24 +189,24 @@ namespace teszt_C
         private void queryAttachmentListButton_Click(object sender, EventArgs e)
         { // Handles queryAttachmentListButton.Click
             earAPI.QueryAttachmentListRequest request = new earAPI.QueryAttachmentListRequest();
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryAttachmentListResponse mresponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryAttachmentListResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mresponse = (earAPI.QueryAttachmentListResponse)serializer.Deserialize(reader);
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -214,25 +214,25 @@ namespace teszt_C
         private void purgeAttachmentButton_Click(object sender, EventArgs e)
         { // Handles purgeAttachmentButton.Click
             earAPI.PurgeAttachmentRequest request = new earAPI.PurgeAttachmentRequest();
-            ((earAPI.PurgeAttachmentRequestType)request).claimCheckId = purgeClaimIDTextBox.Text;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.claimCheckId = purgeClaimIDTextBox.Text;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.PurgeAttachmentResponse mresponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.PurgeAttachmentResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mresponse = (earAPI.PurgeAttachmentResponse)serializer.Deserialize(reader);
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -242,37 +242,37 @@ namespace teszt_C
 
             string xmlFile = System.IO.File.ReadAllText(xmlFileTextBox.Text, System.Text.Encoding.UTF8);
             earAPI.ManageDeclarationUploadRequest request = new earAPI.ManageDeclarationUploadRequest();
-            ((earAPI.ManageDeclarationUploadRequestType)request).partitionCount = "1";
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash = new earAPI.CryptoType();
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlFile, SHA3.SHA3Bitsize.SHA512);
-            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
-            ((earAPI.ManageDeclarationUploadRequestType)request).xsdVersion = "eardata_2.0";
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = tolDateTimePicker.Value;
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = igDateTimePicker.Value;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.partitionCount = "1";
+            request.contentHash = new earAPI.CryptoType();
+            request.contentHash.cryptoType = "SHA3-512";
+            request.contentHash.Value = SHA3.SHA3.CalculateSHA3(xmlFile, SHA3.SHA3Bitsize.SHA512);
+            request.declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
+            request.xsdVersion = "eardata_2.0";
+            request.requestPeriodStart = tolDateTimePicker.Value;
+            request.requestPeriodEnd = igDateTimePicker.Value;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.ManageDeclarationUploadResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationUploadResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.ManageDeclarationUploadResponse)serializer.Deserialize(reader);
-                declarationIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId;
-                mdutolDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidFrom;
-                mduigDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidTo;
-                cancelIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).cancelledDeclarationUploadId;
+                declarationIDTextBox.Text = mResponse.declarationUploadId;
+                mdutolDateTimePicker.Value = mResponse.declarationUploadValidFrom;
+                mduigDateTimePicker.Value = mResponse.declarationUploadValidTo;
+                cancelIDTextBox.Text = mResponse.cancelledDeclarationUploadId;
                 savestate();
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -298,31 +298,31 @@ namespace teszt_C
             {
                 int partitionNumber = i + 1;
                 earAPI.ManageDeclarationPartitionRequest request = new earAPI.ManageDeclarationPartitionRequest();
-                ((earAPI.ManageDeclarationPartitionRequestType)request).declarationUploadId = declarationIDTextBox.Text;
-                ((earAPI.ManageDeclarationPartitionRequestType)request).partition = partitionNumber.ToString();
+                request.declarationUploadId = declarationIDTextBox.Text;
+                request.partition = partitionNumber.ToString();
                 request.CompressedDeclaration = compressedDeclaration;
 
-                var xml = ((earAPI.BasicEVatRequestType)request).GenXML("ManageDeclarationPartitionRequest");
+                var xml = request.GenXML("ManageDeclarationPartitionRequest");
                 var doc = System.Xml.Linq.XDocument.Parse(xml);
                 RichTextBox1.Text = doc.ToString();
-                ((earAPI.BasicEVatRequestType)request).SendMultipart(xml, partitions[i], "declaration.xml.gz");
-                if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+                request.SendMultipart(xml, partitions[i], "declaration.xml.gz");
+                if (!string.IsNullOrEmpty(request.response))
                 {
-                    var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                    var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                     RichTextBox2.Text = xmlres.ToString();
                     earAPI.ManageDeclarationPartitionResponse mResponse;
                     var manageAttachmentUploadResponseXmlRootAttribute = new System.Xml.Serialization.XmlRootAttribute() { ElementName = "ManageDeclarationPartitionResponse", Namespace = "http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable = false };
                     System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationPartitionResponse), manageAttachmentUploadResponseXmlRootAttribute);
 
-                    using (System.IO.StringReader sr = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                    using (System.IO.StringReader sr = new System.IO.StringReader(request.response))
                         mResponse = (earAPI.ManageDeclarationPartitionResponse)serializer.Deserialize(sr);
-                    declarationUploadIDTextBox.Text = ((earAPI.ManageDeclarationPartitionResponseType)mResponse).declarationUploadId;
-                    partitionTextBox.Text = ((earAPI.ManageDeclarationPartitionResponseType)mResponse).partition.ToString();
+                    declarationUploadIDTextBox.Text = mResponse.declarationUploadId;
+                    partitionTextBox.Text = mResponse.partition.ToString();
                     savestate();
                 }
                 else
                 {
-                    var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                    var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                     RichTextBox2.Text = xmlres.ToString();
                 }
 
@@ -332,28 +332,28 @@ namespace teszt_C
         private void manageDeclarationFinalizeButton_Click(object sender, EventArgs e)
         { // Handles manageDeclarationFinalizeButton.Click
             earAPI.ManageDeclarationFinalizeRequest request = new earAPI.ManageDeclarationFinalizeRequest();
-            ((earAPI.ManageDeclarationFinalizeRequestType)request).declarationUploadId = declarationIDTextBox.Text;
-            ((earAPI.ManageDeclarationFinalizeRequestType)request).preliminaryConfirmation = false;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationUploadId = declarationIDTextBox.Text;
+            request.preliminaryConfirmation = false;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.ManageDeclarationFinalizeResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationFinalizeResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.ManageDeclarationFinalizeResponse)serializer.Deserialize(reader);
-                declarationProcessingIdTextBox.Text = ((earAPI.ManageDeclarationFinalizeResponseType)mResponse).declarationProcessingId;
+                declarationProcessingIdTextBox.Text = mResponse.declarationProcessingId;
                 savestate();
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
 
@@ -363,26 +363,26 @@ namespace teszt_C
         { // Handles manageDeclarationSubmissionButton.Click
 
             earAPI.ManageDeclarationSubmissionRequest request = new earAPI.ManageDeclarationSubmissionRequest();
-            ((earAPI.ManageDeclarationSubmissionRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.ManageDeclarationSubmissionRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationProcessingId = declarationProcessingIdTextBox.Text;
+            request.declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.ManageDeclarationSubmissionResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationSubmissionResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.ManageDeclarationSubmissionResponse)serializer.Deserialize(reader);
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -390,27 +390,27 @@ namespace teszt_C
         private void queryDeclarationProcessingStatusButton_Click(object sender, EventArgs e)
         { // Handles queryDeclarationProcessingStatusButton.Click
             earAPI.QueryDeclarationProcessingStatusRequest request = new earAPI.QueryDeclarationProcessingStatusRequest();
-            ((earAPI.QueryDeclarationProcessingStatusRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.QueryDeclarationProcessingStatusRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationProcessingId = declarationProcessingIdTextBox.Text;
+            request.declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryDeclarationProcessingStatusResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationProcessingStatusResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryDeclarationProcessingStatusResponse)serializer.Deserialize(reader);
-                qDPresponseTextBox.Text = ((earAPI.QueryDeclarationProcessingStatusResponseType)mResponse).declarationProcessingStatus.declarationStatus.declarationStatusMessage;
+                qDPresponseTextBox.Text = mResponse.declarationProcessingStatus.declarationStatus.declarationStatusMessage;
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -418,31 +418,31 @@ namespace teszt_C
         private void queryCustomsDeclarationDigestButton_Click(object sender, EventArgs e)
         { // Handles queryCustomsDeclarationDigestButton.Click
             earAPI.QueryCustomsDeclarationDigestRequest request = new earAPI.QueryCustomsDeclarationDigestRequest();
-            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).page = 1;
-            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
-            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationQueryParams = new earAPI.DeclarationQueryType();
+            request.page = 1;
+            request.declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
+            request.declarationQueryParams = new earAPI.DeclarationQueryType();
             earAPI.MandatoryDeclarationQueryParamsType mandatoryDeclarationQueryParams = new earAPI.MandatoryDeclarationQueryParamsType();
             mandatoryDeclarationQueryParams.declarationDateFrom = System.DateTime.Now;
             mandatoryDeclarationQueryParams.declarationDateTo = System.DateTime.Now;
-            ((earAPI.QueryCustomsDeclarationDigestRequestType)request).declarationQueryParams.mandatoryDeclarationQueryParams = mandatoryDeclarationQueryParams;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationQueryParams.mandatoryDeclarationQueryParams = mandatoryDeclarationQueryParams;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryCustomsDeclarationDigestResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryCustomsDeclarationDigestResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryCustomsDeclarationDigestResponse)serializer.Deserialize(reader);
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -450,42 +450,42 @@ namespace teszt_C
         private void queryInvoiceTaxCodeButton_Click(object sender, EventArgs e)
         { // Handles queryInvoiceTaxCodeButton.Click
             earAPI.QueryInvoiceTaxCodeRequest request = new earAPI.QueryInvoiceTaxCodeRequest();
-            ((earAPI.QueryInvoiceTaxCodeRequestType)request).invoiceNumberQuery = new earAPI.InvoiceNumberQueryType();
-            ((earAPI.QueryInvoiceTaxCodeRequestType)request).invoiceNumberQuery.invoiceDirection = earAPI.InvoiceDirectionType.OUTBOUND;
-            ((earAPI.QueryInvoiceTaxCodeRequestType)request).invoiceNumberQuery.invoiceNumber = "00001/24/PP";
-            ((earAPI.QueryInvoiceTaxCodeRequestType)request).additionalInvoiceTaxCodeQueryParams = new earAPI.AdditionalInvoiceTaxCodeQueryParamsType();
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.invoiceNumberQuery = new earAPI.InvoiceNumberQueryType();
+            request.invoiceNumberQuery.invoiceDirection = earAPI.InvoiceDirectionType.OUTBOUND;
+            request.invoiceNumberQuery.invoiceNumber = "00001/24/PP";
+            request.additionalInvoiceTaxCodeQueryParams = new earAPI.AdditionalInvoiceTaxCodeQueryParamsType();
+            var xml = request.GenXML();
             RichTextBox1.Text = Utils.PrettyXML(xml);
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
         }
 
         private void queryCustomsDeclarationTaxCodeButton_Click(object sender, EventArgs e)
         { // Handles queryCustomsDeclarationTaxCodeButton.Click
             earAPI.QueryCustomsDeclarationTaxCodeRequest request = new earAPI.QueryCustomsDeclarationTaxCodeRequest();
-            ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).resolutionId = "";
-            ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).cdpsId = "";
-            ((earAPI.QueryCustomsDeclarationTaxCodeRequestType)request).declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.resolutionId = "";
+            request.cdpsId = "";
+            request.declarationDirection = earAPI.DeclarationDirectionType.IMPORTER;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryCustomsDeclarationTaxCodeResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryCustomsDeclarationTaxCodeResponse));
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryCustomsDeclarationTaxCodeResponse)serializer.Deserialize(reader);
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -493,81 +493,81 @@ namespace teszt_C
         private void queryDocumentListButton_Click(object sender, EventArgs e)
         { // Handles queryDocumentListButton.Click
             earAPI.QueryDocumentListRequest request = new earAPI.QueryDocumentListRequest();
-            ((earAPI.QueryDocumentListRequestType)request).taxpointDateFrom = tolDateTimePicker.Value;
-            ((earAPI.QueryDocumentListRequestType)request).taxpointDateTo = igDateTimePicker.Value;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.taxpointDateFrom = tolDateTimePicker.Value;
+            request.taxpointDateTo = igDateTimePicker.Value;
+            var xml = request.GenXML();
             RichTextBox1.Text = Utils.PrettyXML(xml);
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
             // An error reply is only shown.
             if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDocumentListResponse qdresponse = new earAPI.QueryDocumentListResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResponse));
-            using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+            using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDocumentListResponse)serializer.Deserialize(reader);
 
-            qDLTextBox.Text = ((earAPI.QueryDocumentListResponseType)qdresponse).queryId;
+            qDLTextBox.Text = qdresponse.queryId;
         }
 
         private void queryDocumentListResultButton_Click(object sender, EventArgs e)
         { // Handles queryDocumentListResultButton.Click
             earAPI.QueryDocumentListResultRequest request = new earAPI.QueryDocumentListResultRequest();
-            ((earAPI.QueryDocumentListResultRequestType)request).queryId = qDLTextBox.Text;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.queryId = qDLTextBox.Text;
+            var xml = request.GenXML();
             RichTextBox1.Text = Utils.PrettyXML(xml);
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
             if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDocumentListResultResponse qdresponse = new earAPI.QueryDocumentListResultResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResultResponse));
-            using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+            using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDocumentListResultResponse)serializer.Deserialize(reader);
-            DataGridView1.DataSource = ((earAPI.QueryDocumentListResultResponseType)qdresponse).documentList.invoiceDigest;
-            DataGridView2.DataSource = ((earAPI.QueryDocumentListResultResponseType)qdresponse).documentList.cashRegisterDigest;
-            DataGridView3.DataSource = ((earAPI.QueryDocumentListResultResponseType)qdresponse).documentList.declarationDigest;
+            DataGridView1.DataSource = qdresponse.documentList.invoiceDigest;
+            DataGridView2.DataSource = qdresponse.documentList.cashRegisterDigest;
+            DataGridView3.DataSource = qdresponse.documentList.declarationDigest;
         }
 
         private void queryDeclarationListButton_Click(object sender, EventArgs e)
         { // Handles queryDeclarationListButton.Click
             earAPI.QueryDeclarationListRequest request = new earAPI.QueryDeclarationListRequest();
-            ((earAPI.QueryDeclarationListRequestType)request).taxpointDateFrom = System.Convert.ToDateTime("2025.10.01");
-            ((earAPI.QueryDeclarationListRequestType)request).taxpointDateTo = System.Convert.ToDateTime("2025.10.31");
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.taxpointDateFrom = System.Convert.ToDateTime("2025.10.01");
+            request.taxpointDateTo = System.Convert.ToDateTime("2025.10.31");
+            var xml = request.GenXML();
             RichTextBox1.Text = Utils.PrettyXML(xml);
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            RichTextBox2.Text = string.IsNullOrEmpty(response) ? Utils.PrettyXML(((earAPI.BasicEVatRequestType)request).errorresponse) : response;
+            request.Send(xml);
+            var response = request.response;
+            RichTextBox2.Text = string.IsNullOrEmpty(response) ? Utils.PrettyXML(request.errorresponse) : response;
             if (string.IsNullOrEmpty(response)) return;
             earAPI.QueryDeclarationListResponse qdresponse = new earAPI.QueryDeclarationListResponse();
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationListResponse));
-            using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+            using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDeclarationListResponse)serializer.Deserialize(reader);
         }
 
         private void queryDeclarationDataButton_Click(object sender, EventArgs e)
         { // Handles queryDeclarationDataButton.Click
             earAPI.QueryDeclarationDataRequest request = new earAPI.QueryDeclarationDataRequest();
-            ((earAPI.QueryDeclarationDataRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationProcessingId = declarationProcessingIdTextBox.Text;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryDeclarationDataResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationDataResponse));
                 string xmlRes;
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryDeclarationDataResponse)serializer.Deserialize(reader);
-                xmlRes = System.Text.Encoding.UTF8.GetString(((earAPI.QueryDeclarationDataResponseType)mResponse).declarationData.BevfeldData);
+                xmlRes = System.Text.Encoding.UTF8.GetString(mResponse.declarationData.BevfeldData);
                 var fw = new
                 frmFileViewer();
 
@@ -577,7 +577,7 @@ namespace teszt_C
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -585,25 +585,25 @@ namespace teszt_C
         private void queryTaxCodeCatalogButton_Click(object sender, EventArgs e)
         { // Handles queryTaxCodeCatalogButton.Click
             earAPI.QueryTaxCodeCatalogRequest request = new earAPI.QueryTaxCodeCatalogRequest();
-            ((earAPI.QueryTaxCodeCatalogRequestType)request).taxpointDate = tolDateTimePicker.Value;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.taxpointDate = tolDateTimePicker.Value;
+            var xml = request.GenXML();
             RichTextBox1.Text = Utils.PrettyXML(xml);
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
                 earAPI.QueryTaxCodeCatalogResponse mResponse;
                 var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryTaxCodeCatalogResponse));
                 List<earAPI.TaxCodesType> taxCodes;
-                using (System.IO.TextReader reader = new System.IO.StringReader(((earAPI.BasicEVatRequestType)request).response))
+                using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryTaxCodeCatalogResponse)serializer.Deserialize(reader);
-                taxCodes = ((earAPI.QueryTaxCodeCatalogResponseType)mResponse).taxCodeCatalog.taxCodes;
+                taxCodes = mResponse.taxCodeCatalog.taxCodes;
                 dataGridView4.DataSource = taxCodes;
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -611,22 +611,22 @@ namespace teszt_C
         private void queryVatDeclarationDataButton_Click(object sender, EventArgs e)
         { // Handles queryVatDeclarationDataButton.Click
             earAPI.QueryVatDeclarationDataRequest request = new earAPI.QueryVatDeclarationDataRequest();
-            ((earAPI.QueryVatDeclarationDataRequestType)request).declarationProcessingId = declarationProcessingIdTextBox.Text;
-            ((earAPI.QueryVatDeclarationDataRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
-            var xml = ((earAPI.BasicEVatRequestType)request).GenXML();
+            request.declarationProcessingId = declarationProcessingIdTextBox.Text;
+            request.declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.BasicEVatRequestType)request).Send(xml);
-            var response = ((earAPI.BasicEVatRequestType)request).response;
-            var errorResponse = ((earAPI.BasicEVatRequestType)request).errorresponse;
-            if (!string.IsNullOrEmpty(((earAPI.BasicEVatRequestType)request).response))
+            request.Send(xml);
+            var response = request.response;
+            var errorResponse = request.errorresponse;
+            if (!string.IsNullOrEmpty(request.response))
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).response);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                 RichTextBox2.Text = xmlres.ToString();
             }
             else
             {
-                var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.BasicEVatRequestType)request).errorresponse);
+                var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                 RichTextBox2.Text = xmlres.ToString();
             }
         }
@@ -668,7 +668,7 @@ namespace teszt_C
                         using (System.IO.StringReader stringReader = new System.IO.StringReader(xmlFile))
                             validDeclarationData = (earData.VatDeclarationData)serializer.Deserialize(stringReader);
 
-                        var declarationInfo = ((earData.VatDeclarationDataType)validDeclarationData).declarationInfo;
+                        var declarationInfo = validDeclarationData.declarationInfo;
 
                         tolDateTimePicker.Value = declarationInfo.declarationPeriodStart;
                         igDateTimePicker.Value = declarationInfo.declarationPeriodEnd;
@@ -809,48 +809,48 @@ namespace teszt_C
             }
 
             earAPI.ManageDeclarationUploadRequest request = new earAPI.ManageDeclarationUploadRequest();
-            ((earAPI.ManageDeclarationUploadRequestType)request).partitionCount = partitionFiles.Length.ToString();
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash = new earAPI.CryptoType();
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.cryptoType = "SHA3-512";
-            ((earAPI.ManageDeclarationUploadRequestType)request).contentHash.Value = contentHash;
-            ((earAPI.ManageDeclarationUploadRequestType)request).declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
-            ((earAPI.ManageDeclarationUploadRequestType)request).xsdVersion = "eardata_2.0";
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodStart = ((earData.VatDeclarationDataType)validDeclarationData).declarationInfo.declarationPeriodStart;
-            ((earAPI.ManageDeclarationUploadRequestType)request).requestPeriodEnd = ((earData.VatDeclarationDataType)validDeclarationData).declarationInfo.declarationPeriodEnd;
+            request.partitionCount = partitionFiles.Length.ToString();
+            request.contentHash = new earAPI.CryptoType();
+            request.contentHash.cryptoType = "SHA3-512";
+            request.contentHash.Value = contentHash;
+            request.declarationSchema = earAPI.DeclarationSchemaType.VAT_DECLARATION;
+            request.xsdVersion = "eardata_2.0";
+            request.requestPeriodStart = validDeclarationData.declarationInfo.declarationPeriodStart;
+            request.requestPeriodEnd = validDeclarationData.declarationInfo.declarationPeriodEnd;
 
-            var xml = ((earAPI.ManageDeclarationUploadRequestType)request).GenXML();
+            var xml = request.GenXML();
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
-            ((earAPI.ManageDeclarationUploadRequestType)request).Send(xml);
+            request.Send(xml);
 
-            if (string.IsNullOrEmpty(((earAPI.ManageDeclarationUploadRequestType)request).response))
+            if (string.IsNullOrEmpty(request.response))
             {
-                if (!string.IsNullOrEmpty(((earAPI.ManageDeclarationUploadRequestType)request).errorresponse))
+                if (!string.IsNullOrEmpty(request.errorresponse))
                 {
-                    var xmlres = System.Xml.Linq.XDocument.Parse(((earAPI.ManageDeclarationUploadRequestType)request).errorresponse);
+                    var xmlres = System.Xml.Linq.XDocument.Parse(request.errorresponse);
                     RichTextBox2.Text = xmlres.ToString();
                 }
                 return;
             }
 
-            var responseDoc = System.Xml.Linq.XDocument.Parse(((earAPI.ManageDeclarationUploadRequestType)request).response);
+            var responseDoc = System.Xml.Linq.XDocument.Parse(request.response);
             RichTextBox2.Text = responseDoc.ToString();
 
             earAPI.ManageDeclarationUploadResponse mResponse;
             var manageDeclarationUploadResponseSerializer =
                 new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationUploadResponse));
 
-            using (System.IO.StringReader responseReader = new System.IO.StringReader(((earAPI.ManageDeclarationUploadRequestType)request).response))
+            using (System.IO.StringReader responseReader = new System.IO.StringReader(request.response))
             {
                 mResponse = (earAPI.ManageDeclarationUploadResponse)manageDeclarationUploadResponseSerializer.Deserialize(responseReader);
             }
 
-            declarationIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId;
-            mdutolDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidFrom;
-            mduigDateTimePicker.Value = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadValidTo;
-            cancelIDTextBox.Text = ((earAPI.ManageDeclarationUploadResponseType)mResponse).cancelledDeclarationUploadId;
+            declarationIDTextBox.Text = mResponse.declarationUploadId;
+            mdutolDateTimePicker.Value = mResponse.declarationUploadValidFrom;
+            mduigDateTimePicker.Value = mResponse.declarationUploadValidTo;
+            cancelIDTextBox.Text = mResponse.cancelledDeclarationUploadId;
 
-            if (string.IsNullOrWhiteSpace(((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId))
+            if (string.IsNullOrWhiteSpace(mResponse.declarationUploadId))
             {
                 throw new System.Exception("A manageDeclarationUpload válasz nem tartalmaz declarationUploadId értéket.");
             }
@@ -861,27 +861,27 @@ namespace teszt_C
                 byte[] partitionBytes = System.IO.File.ReadAllBytes(partitionFiles[i]);
 
                 earAPI.ManageDeclarationPartitionRequest partitionRequest = new earAPI.ManageDeclarationPartitionRequest();
-                ((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).declarationUploadId = ((earAPI.ManageDeclarationUploadResponseType)mResponse).declarationUploadId;
-                ((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).partition = partitionNumber.ToString();
+                partitionRequest.declarationUploadId = mResponse.declarationUploadId;
+                partitionRequest.partition = partitionNumber.ToString();
                 partitionRequest.CompressedDeclaration = compressedDeclaration;
 
-                var partitionXml = ((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).GenXML("ManageDeclarationPartitionRequest");
+                var partitionXml = partitionRequest.GenXML("ManageDeclarationPartitionRequest");
                 doc = System.Xml.Linq.XDocument.Parse(partitionXml);
                 RichTextBox1.Text = doc.ToString();
-                ((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).SendMultipart(partitionXml, partitionBytes, "declaration.xml.gz");
+                partitionRequest.SendMultipart(partitionXml, partitionBytes, "declaration.xml.gz");
 
-                if (string.IsNullOrEmpty(((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).response))
+                if (string.IsNullOrEmpty(partitionRequest.response))
                 {
-                    if (!string.IsNullOrEmpty(((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).errorresponse))
+                    if (!string.IsNullOrEmpty(partitionRequest.errorresponse))
                     {
-                        var xmlerr = System.Xml.Linq.XDocument.Parse(((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).errorresponse);
+                        var xmlerr = System.Xml.Linq.XDocument.Parse(partitionRequest.errorresponse);
                         RichTextBox2.Text = xmlerr.ToString();
                     }
 
                     return;
                 }
 
-                var partitionResponseDoc = System.Xml.Linq.XDocument.Parse(((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).response);
+                var partitionResponseDoc = System.Xml.Linq.XDocument.Parse(partitionRequest.response);
                 RichTextBox2.Text = partitionResponseDoc.ToString();
 
                 earAPI.ManageDeclarationPartitionResponse mPartitionResponse;
@@ -895,13 +895,13 @@ namespace teszt_C
                 var partitionSerializer =
                     new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationPartitionResponse), partitionRootAttribute);
 
-                using (System.IO.StringReader partitionReader = new System.IO.StringReader(((earAPI.ManageDeclarationPartitionRequestType)partitionRequest).response))
+                using (System.IO.StringReader partitionReader = new System.IO.StringReader(partitionRequest.response))
                 {
                     mPartitionResponse = (earAPI.ManageDeclarationPartitionResponse)partitionSerializer.Deserialize(partitionReader);
                 }
 
-                declarationUploadIDTextBox.Text = ((earAPI.ManageDeclarationPartitionResponseType)mPartitionResponse).declarationUploadId;
-                partitionTextBox.Text = ((earAPI.ManageDeclarationPartitionResponseType)mPartitionResponse).partition.ToString();
+                declarationUploadIDTextBox.Text = mPartitionResponse.declarationUploadId;
+                partitionTextBox.Text = mPartitionResponse.partition.ToString();
             }
             savestate();
         }
