@@ -15,8 +15,7 @@ namespace teszt_C
 
         private DeclarationUploadPackage declarationPackage;
         private earData.VatDeclarationData validDeclarationData;
-        private
-        const int MaxPartitionSize = 128 * 1024 * 1024;
+        private const int MaxPartitionSize = 128 * 1024 * 1024;
 
         private System.ComponentModel.IContainer components;
         private System.Windows.Forms.Button manageAttachmentUploadButton;
@@ -84,7 +83,7 @@ namespace teszt_C
         private System.Windows.Forms.Label Label6;
         private System.Windows.Forms.TextBox declarationMethodTextBox;
         private System.Windows.Forms.TextBox declarationFrequencyTextBox;
-        private System.Windows.Forms.CheckBox navCorrestionCheckBox;
+        private System.Windows.Forms.CheckBox navCorrectionCheckBox;
         private System.Windows.Forms.TextBox versionTextBox;
         private System.Windows.Forms.Label Label7;
         private System.Windows.Forms.Button m2mUploadButton;
@@ -150,13 +149,13 @@ namespace teszt_C
 
             byte[] attachmentData = System.IO.File.ReadAllBytes(attachmentTextBox.Text);
             earAPI.ManageAttachmentUploadRequest request = new earAPI.ManageAttachmentUploadRequest();
-            var fileExtesion = System.IO.Path.GetExtension(attachmentTextBox.Text).ToLower();
+            var fileExtension = System.IO.Path.GetExtension(attachmentTextBox.Text).ToLower();
             request.fileName = System.IO.Path.GetFileNameWithoutExtension(attachmentTextBox.Text);
-            if (fileExtesion == ".pdf")
+            if (fileExtension == ".pdf")
                 request.fileExtension = earAPI.FileExtensionType.PDF;
-            if (fileExtesion == ".jpg" || fileExtesion == ".jpeg")
+            if (fileExtension == ".jpg" || fileExtension == ".jpeg")
                 request.fileExtension = earAPI.FileExtensionType.JPEG;
-            if (fileExtesion == ".png")
+            if (fileExtension == ".png")
                 request.fileExtension = earAPI.FileExtensionType.PNG;
             request.contentHash = new earAPI.CryptoType();
 
@@ -193,8 +192,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -219,8 +216,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -254,8 +249,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -268,7 +261,7 @@ namespace teszt_C
                 mdutolDateTimePicker.Value = mResponse.declarationUploadValidFrom;
                 mduigDateTimePicker.Value = mResponse.declarationUploadValidTo;
                 cancelIDTextBox.Text = mResponse.cancelledDeclarationUploadId;
-                savestate();
+                SaveState();
             }
             else
             {
@@ -311,14 +304,14 @@ namespace teszt_C
                     var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
                     RichTextBox2.Text = xmlres.ToString();
                     earAPI.ManageDeclarationPartitionResponse mResponse;
-                    var manageAttachmentUploadResponseXmlRootAttribute = new System.Xml.Serialization.XmlRootAttribute() { ElementName = "ManageDeclarationPartitionResponse", Namespace = "http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable = false };
-                    System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationPartitionResponse), manageAttachmentUploadResponseXmlRootAttribute);
+                    var manageDeclarationPartitionResponseXmlRootAttribute = new System.Xml.Serialization.XmlRootAttribute() { ElementName = "ManageDeclarationPartitionResponse", Namespace = "http://schemas.nav.gov.hu/EAR/2.0/api", IsNullable = false };
+                    System.Xml.Serialization.XmlSerializer serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.ManageDeclarationPartitionResponse), manageDeclarationPartitionResponseXmlRootAttribute);
 
                     using (System.IO.StringReader sr = new System.IO.StringReader(request.response))
                         mResponse = (earAPI.ManageDeclarationPartitionResponse)serializer.Deserialize(sr);
                     declarationUploadIDTextBox.Text = mResponse.declarationUploadId;
                     partitionTextBox.Text = mResponse.partition.ToString();
-                    savestate();
+                    SaveState();
                 }
                 else
                 {
@@ -338,8 +331,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -349,7 +340,7 @@ namespace teszt_C
                 using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.ManageDeclarationFinalizeResponse)serializer.Deserialize(reader);
                 declarationProcessingIdTextBox.Text = mResponse.declarationProcessingId;
-                savestate();
+                SaveState();
             }
             else
             {
@@ -369,8 +360,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -396,8 +385,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -429,8 +416,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -472,8 +457,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -503,7 +486,7 @@ namespace teszt_C
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
             // An error reply is only shown.
             if (string.IsNullOrEmpty(response)) return;
-            earAPI.QueryDocumentListResponse qdresponse = new earAPI.QueryDocumentListResponse();
+            earAPI.QueryDocumentListResponse qdresponse;
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDocumentListResponse)serializer.Deserialize(reader);
@@ -522,7 +505,7 @@ namespace teszt_C
             var errorResponse = request.errorresponse;
             RichTextBox2.Text = Utils.PrettyXML(string.IsNullOrEmpty(response) ? errorResponse : response);
             if (string.IsNullOrEmpty(response)) return;
-            earAPI.QueryDocumentListResultResponse qdresponse = new earAPI.QueryDocumentListResultResponse();
+            earAPI.QueryDocumentListResultResponse qdresponse;
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDocumentListResultResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDocumentListResultResponse)serializer.Deserialize(reader);
@@ -542,7 +525,7 @@ namespace teszt_C
             var response = request.response;
             RichTextBox2.Text = string.IsNullOrEmpty(response) ? Utils.PrettyXML(request.errorresponse) : response;
             if (string.IsNullOrEmpty(response)) return;
-            earAPI.QueryDeclarationListResponse qdresponse = new earAPI.QueryDeclarationListResponse();
+            earAPI.QueryDeclarationListResponse qdresponse;
             var serializer = new System.Xml.Serialization.XmlSerializer(typeof(earAPI.QueryDeclarationListResponse));
             using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                 qdresponse = (earAPI.QueryDeclarationListResponse)serializer.Deserialize(reader);
@@ -556,8 +539,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -568,8 +549,7 @@ namespace teszt_C
                 using (System.IO.TextReader reader = new System.IO.StringReader(request.response))
                     mResponse = (earAPI.QueryDeclarationDataResponse)serializer.Deserialize(reader);
                 xmlRes = System.Text.Encoding.UTF8.GetString(mResponse.declarationData.BevfeldData);
-                var fw = new
-                frmFileViewer();
+                var fw = new frmFileViewer();
 
                 fw.szoveg = xmlRes;
                 fw.ShowDialog();
@@ -617,8 +597,6 @@ namespace teszt_C
             var doc = System.Xml.Linq.XDocument.Parse(xml);
             RichTextBox1.Text = doc.ToString();
             request.Send(xml);
-            var response = request.response;
-            var errorResponse = request.errorresponse;
             if (!string.IsNullOrEmpty(request.response))
             {
                 var xmlres = System.Xml.Linq.XDocument.Parse(request.response);
@@ -677,7 +655,7 @@ namespace teszt_C
                         declarationFrequencyTextBox.Text = Enum.GetName(typeof(earData.DeclarationFrequencyType), declarationInfo.declarationFrequency);
                         declarationMethodTextBox.Text = Enum.GetName(typeof(earData.DeclarationMethodType), declarationInfo.declarationMethod);
                         versionTextBox.Text = declarationInfo.version;
-                        navCorrestionCheckBox.Checked = declarationInfo.navCorrection;
+                        navCorrectionCheckBox.Checked = declarationInfo.navCorrection;
                     }
                 }
             }
@@ -722,7 +700,7 @@ namespace teszt_C
 
         }
 
-        private void savestate()
+        private void SaveState()
         {
             var root = new System.Xml.Linq.XElement("State");
             foreach (var tb in TabPage6.Controls.OfType<System.Windows.Forms.TextBox>())
@@ -903,7 +881,7 @@ namespace teszt_C
                 declarationUploadIDTextBox.Text = mPartitionResponse.declarationUploadId;
                 partitionTextBox.Text = mPartitionResponse.partition.ToString();
             }
-            savestate();
+            SaveState();
         }
 
         private void XSDButton_Click(object sender, EventArgs e)
@@ -983,7 +961,7 @@ namespace teszt_C
             this.XMLButton = new System.Windows.Forms.Button();
             this.XSDButton = new System.Windows.Forms.Button();
             this.m2mUploadButton = new System.Windows.Forms.Button();
-            this.navCorrestionCheckBox = new System.Windows.Forms.CheckBox();
+            this.navCorrectionCheckBox = new System.Windows.Forms.CheckBox();
             this.versionTextBox = new System.Windows.Forms.TextBox();
             this.Label7 = new System.Windows.Forms.Label();
             this.declarationMethodTextBox = new System.Windows.Forms.TextBox();
@@ -1338,7 +1316,7 @@ namespace teszt_C
             this.TabPage6.Controls.Add(this.XMLButton);
             this.TabPage6.Controls.Add(this.XSDButton);
             this.TabPage6.Controls.Add(this.m2mUploadButton);
-            this.TabPage6.Controls.Add(this.navCorrestionCheckBox);
+            this.TabPage6.Controls.Add(this.navCorrectionCheckBox);
             this.TabPage6.Controls.Add(this.versionTextBox);
             this.TabPage6.Controls.Add(this.Label7);
             this.TabPage6.Controls.Add(this.declarationMethodTextBox);
@@ -1404,15 +1382,15 @@ namespace teszt_C
             this.m2mUploadButton.Text = "M2MUpload - E-VAT tool";
             this.m2mUploadButton.UseVisualStyleBackColor = true;
 
-            this.navCorrestionCheckBox.AutoSize = true;
-            this.navCorrestionCheckBox.CheckAlign = System.Drawing.ContentAlignment.MiddleRight;
-            this.navCorrestionCheckBox.Enabled = false;
-            this.navCorrestionCheckBox.Location = new System.Drawing.Point(851, 48);
-            this.navCorrestionCheckBox.Name = "navCorrestionCheckBox";
-            this.navCorrestionCheckBox.Size = new System.Drawing.Size(71, 17);
-            this.navCorrestionCheckBox.TabIndex = 31;
-            this.navCorrestionCheckBox.Text = "Korrekció";
-            this.navCorrestionCheckBox.UseVisualStyleBackColor = true;
+            this.navCorrectionCheckBox.AutoSize = true;
+            this.navCorrectionCheckBox.CheckAlign = System.Drawing.ContentAlignment.MiddleRight;
+            this.navCorrectionCheckBox.Enabled = false;
+            this.navCorrectionCheckBox.Location = new System.Drawing.Point(851, 48);
+            this.navCorrectionCheckBox.Name = "navCorrectionCheckBox";
+            this.navCorrectionCheckBox.Size = new System.Drawing.Size(71, 17);
+            this.navCorrectionCheckBox.TabIndex = 31;
+            this.navCorrectionCheckBox.Text = "Korrekció";
+            this.navCorrectionCheckBox.UseVisualStyleBackColor = true;
 
             this.versionTextBox.Location = new System.Drawing.Point(891, 18);
             this.versionTextBox.Name = "versionTextBox";

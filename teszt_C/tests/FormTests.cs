@@ -11,7 +11,7 @@ using static teszt_C.Tests.FormDriver;
 namespace teszt_C.Tests
 {
     /// <summary>
-    /// One test per job of Form1, driving the real form against the e-VAT stand-in.
+    /// One test per task of Form1, driving the real form against the e-VAT stand-in.
     /// </summary>
     public class FormTests
     {
