@@ -35,6 +35,6 @@ done
 # -noappdomain: unloading the tests' domain sometimes hangs Mono's timer thread after the last test.
 $xunit eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow -noappdomain
 # The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
-for tests in 003_tesztvb/tests/bin/Debug/net48/tesztvb.Tests.dll teszt_C/tests/bin/Debug/net48/tesztC.Tests.dll; do
+for tests in teszt_vb/tests/bin/Debug/net48/tesztvb.Tests.dll teszt_C/tests/bin/Debug/net48/tesztC.Tests.dll; do
     (cd "$(dirname "$tests")" && xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain)
 done
