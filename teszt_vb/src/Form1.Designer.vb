@@ -60,7 +60,7 @@ Partial Class Form1
         Me.XMLButton = New System.Windows.Forms.Button()
         Me.XSDButton = New System.Windows.Forms.Button()
         Me.m2mUploadButton = New System.Windows.Forms.Button()
-        Me.navCorrestionCheckBox = New System.Windows.Forms.CheckBox()
+        Me.navCorrectionCheckBox = New System.Windows.Forms.CheckBox()
         Me.versionTextBox = New System.Windows.Forms.TextBox()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.declarationMethodTextBox = New System.Windows.Forms.TextBox()
@@ -491,7 +491,7 @@ Partial Class Form1
         Me.TabPage6.Controls.Add(Me.XMLButton)
         Me.TabPage6.Controls.Add(Me.XSDButton)
         Me.TabPage6.Controls.Add(Me.m2mUploadButton)
-        Me.TabPage6.Controls.Add(Me.navCorrestionCheckBox)
+        Me.TabPage6.Controls.Add(Me.navCorrectionCheckBox)
         Me.TabPage6.Controls.Add(Me.versionTextBox)
         Me.TabPage6.Controls.Add(Me.Label7)
         Me.TabPage6.Controls.Add(Me.declarationMethodTextBox)
@@ -561,17 +561,17 @@ Partial Class Form1
         Me.m2mUploadButton.Text = "M2MUpload - E-VAT tool"
         Me.m2mUploadButton.UseVisualStyleBackColor = True
         '
-        'navCorrestionCheckBox
+        'navCorrectionCheckBox
         '
-        Me.navCorrestionCheckBox.AutoSize = True
-        Me.navCorrestionCheckBox.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.navCorrestionCheckBox.Enabled = False
-        Me.navCorrestionCheckBox.Location = New System.Drawing.Point(851, 48)
-        Me.navCorrestionCheckBox.Name = "navCorrestionCheckBox"
-        Me.navCorrestionCheckBox.Size = New System.Drawing.Size(71, 17)
-        Me.navCorrestionCheckBox.TabIndex = 31
-        Me.navCorrestionCheckBox.Text = "Korrekció"
-        Me.navCorrestionCheckBox.UseVisualStyleBackColor = True
+        Me.navCorrectionCheckBox.AutoSize = True
+        Me.navCorrectionCheckBox.CheckAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.navCorrectionCheckBox.Enabled = False
+        Me.navCorrectionCheckBox.Location = New System.Drawing.Point(851, 48)
+        Me.navCorrectionCheckBox.Name = "navCorrectionCheckBox"
+        Me.navCorrectionCheckBox.Size = New System.Drawing.Size(71, 17)
+        Me.navCorrectionCheckBox.TabIndex = 31
+        Me.navCorrectionCheckBox.Text = "Korrekció"
+        Me.navCorrectionCheckBox.UseVisualStyleBackColor = True
         '
         'versionTextBox
         '
@@ -1023,7 +1023,7 @@ Partial Class Form1
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents declarationMethodTextBox As System.Windows.Forms.TextBox
     Friend WithEvents declarationFrequencyTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents navCorrestionCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents navCorrectionCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents versionTextBox As System.Windows.Forms.TextBox
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents m2mUploadButton As System.Windows.Forms.Button

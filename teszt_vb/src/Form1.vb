@@ -142,9 +142,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -181,9 +178,6 @@ Public Class Form1
         RichTextBox1.Text = requestXMLBuilder.ToString
 
         request.Send(requestXML)
-
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
 
         If (Not String.IsNullOrEmpty(request.response)) Then
 
@@ -238,9 +232,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -262,7 +253,7 @@ Public Class Form1
 
             ' Saves the upload id and cancel id so the partition and finalize steps can use them
             ' after a restart; the validity pickers are not saved.
-            savestate()
+            SaveState()
 
         Else
 
@@ -363,7 +354,7 @@ Public Class Form1
 
                 ' State is saved after each accepted chunk, so after a later failure State.xml
                 ' holds the last accepted partition.
-                savestate()
+                SaveState()
 
             Else
 
@@ -393,9 +384,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -412,7 +400,7 @@ Public Class Form1
             declarationProcessingIdTextBox.Text = response.declarationProcessingId
 
             ' Persists the processing id that the submission, status and data queries read.
-            savestate()
+            SaveState()
 
         Else
 
@@ -438,9 +426,6 @@ Public Class Form1
         RichTextBox1.Text = requestXMLBuilder.ToString
 
         request.Send(requestXML)
-
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
 
         If (Not String.IsNullOrEmpty(request.response)) Then
 
@@ -477,9 +462,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -513,10 +495,10 @@ Public Class Form1
         request.page = 1
         request.declarationDirection = DeclarationDirectionType.IMPORTER
         request.declarationQueryParams = New DeclarationQueryType
-        Dim req As MandatoryDeclarationQueryParamsType = New MandatoryDeclarationQueryParamsType
-        req.declarationDateFrom = Date.Now
-        req.declarationDateTo = Date.Now
-        request.declarationQueryParams.mandatoryDeclarationQueryParams = req
+        Dim mandatoryDeclarationQueryParams As New MandatoryDeclarationQueryParamsType
+        mandatoryDeclarationQueryParams.declarationDateFrom = Date.Now
+        mandatoryDeclarationQueryParams.declarationDateTo = Date.Now
+        request.declarationQueryParams.mandatoryDeclarationQueryParams = mandatoryDeclarationQueryParams
 
         Dim requestXML As String = request.GenXML()
 
@@ -524,9 +506,6 @@ Public Class Form1
         RichTextBox1.Text = requestXMLBuilder.ToString
 
         request.Send(requestXML)
-
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
 
         If (Not String.IsNullOrEmpty(request.response)) Then
 
@@ -585,9 +564,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -627,7 +603,7 @@ Public Class Form1
         ' C) StringReader a válasz stringhez
         ' An error reply is only shown.
         If String.IsNullOrEmpty(request.response) Then Exit Sub
-        Dim response As New QueryDocumentListResponse
+        Dim response As QueryDocumentListResponse
         Dim serializer As New XmlSerializer(GetType(QueryDocumentListResponse))
         Using reader As TextReader = New StringReader(request.response)
             response = DirectCast(serializer.Deserialize(reader), QueryDocumentListResponse)
@@ -652,7 +628,7 @@ Public Class Form1
         RichTextBox2.Text = Utils.PrettyXML(If(String.IsNullOrEmpty(responseXMLstr), errorresponseXMLstr, responseXMLstr))
 
         If String.IsNullOrEmpty(request.response) Then Exit Sub
-        Dim response As New QueryDocumentListResultResponse
+        Dim response As QueryDocumentListResultResponse
         Dim serializer As New XmlSerializer(GetType(QueryDocumentListResultResponse))
         Using reader As TextReader = New StringReader(request.response)
             response = DirectCast(serializer.Deserialize(reader), QueryDocumentListResultResponse)
@@ -682,7 +658,7 @@ Public Class Form1
         RichTextBox2.Text = Utils.PrettyXML(If(String.IsNullOrEmpty(responseXMLstr), errorresponseXMLstr, responseXMLstr))
 
         If String.IsNullOrEmpty(request.response) Then Exit Sub
-        Dim response As New QueryDeclarationListResponse
+        Dim response As QueryDeclarationListResponse
         Dim serializer As New XmlSerializer(GetType(QueryDeclarationListResponse))
         Using reader As TextReader = New StringReader(request.response)
             response = DirectCast(serializer.Deserialize(reader), QueryDeclarationListResponse)
@@ -701,9 +677,6 @@ Public Class Form1
         RichTextBox1.Text = requestXMLBuilder.ToString
 
         request.Send(requestXML)
-
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
 
         If (Not String.IsNullOrEmpty(request.response)) Then
 
@@ -783,9 +756,6 @@ Public Class Form1
 
         request.Send(requestXML)
 
-        Dim stringresponse As String = request.response
-        Dim stringresponseerr As String = request.errorresponse
-
         If (Not String.IsNullOrEmpty(request.response)) Then
 
             Dim responseXMLBuilder As XDocument = XDocument.Parse(request.response)
@@ -848,12 +818,12 @@ Public Class Form1
                         igDateTimePicker.Value = .declarationPeriodEnd
                         ' Enum.GetName returns Nothing for a value outside the enum, which leaves
                         ' the box empty.
-                        declarationTypeTextBox.Text = earData.DeclarationTypeType.GetName(GetType(earData.DeclarationTypeType), .declarationType)
-                        declarationKindTextBox.Text = earData.DeclarationKindType.GetName(GetType(earData.DeclarationKindType), .declarationKind)
-                        declarationFrequencyTextBox.Text = earData.DeclarationFrequencyType.GetName(GetType(earData.DeclarationFrequencyType), .declarationFrequency)
-                        declarationMethodTextBox.Text = earData.DeclarationMethodType.GetName(GetType(earData.DeclarationMethodType), .declarationMethod)
+                        declarationTypeTextBox.Text = [Enum].GetName(GetType(earData.DeclarationTypeType), .declarationType)
+                        declarationKindTextBox.Text = [Enum].GetName(GetType(earData.DeclarationKindType), .declarationKind)
+                        declarationFrequencyTextBox.Text = [Enum].GetName(GetType(earData.DeclarationFrequencyType), .declarationFrequency)
+                        declarationMethodTextBox.Text = [Enum].GetName(GetType(earData.DeclarationMethodType), .declarationMethod)
                         versionTextBox.Text = .version
-                        navCorrestionCheckBox.Checked = .navCorrection
+                        navCorrectionCheckBox.Checked = .navCorrection
 
                     End With
 
@@ -913,7 +883,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub savestate()
+    Private Sub SaveState()
 
         ' The file is rebuilt from scratch each time. Only tagged text boxes on TabPage6 are
         ' written, so date pickers and check boxes are not kept.
@@ -1054,8 +1024,8 @@ Public Class Form1
 
         request.declarationSchema = DeclarationSchemaType.VAT_DECLARATION
         request.xsdVersion = "eardata_2.0"
-        ' The request period comes from the declaration file's own header, not from fixed dates as
-        ' in manageDeclarationUploadButton_Click.
+        ' The request period comes from the declaration file's own header, not from the date
+        ' pickers as in manageDeclarationUploadButton_Click.
         request.requestPeriodStart = declarationData.declarationInfo.declarationPeriodStart
         request.requestPeriodEnd = declarationData.declarationInfo.declarationPeriodEnd
 
@@ -1143,13 +1113,13 @@ Public Class Form1
                     Dim responseXMLBuilder = XDocument.Parse(partRequest.errorresponse)
                     RichTextBox2.Text = responseXMLBuilder.ToString()
                 End If
-                ' Stops at the first failed partition: later partitions are not sent and savestate
+                ' Stops at the first failed partition: later partitions are not sent and SaveState
                 ' is skipped, so State.xml keeps its earlier values.
                 Exit Sub
             End If
 
-            Dim responseDocsup As XDocument = XDocument.Parse(partRequest.response)
-            RichTextBox2.Text = responseDocsup.ToString()
+            Dim partResponseDoc As XDocument = XDocument.Parse(partRequest.response)
+            RichTextBox2.Text = partResponseDoc.ToString()
 
             ' --- Válasz deserializálása ---
             Dim root As New XmlRootAttribute("ManageDeclarationPartitionResponse") With {.Namespace = "http://schemas.nav.gov.hu/EAR/2.0/api", .IsNullable = False}
@@ -1167,7 +1137,7 @@ Public Class Form1
         Next
 
         ' Runs once, only after every partition got a non-empty reply.
-        savestate()
+        SaveState()
 
     End Sub
 

@@ -1,7 +1,7 @@
 Imports System.Xml.Linq
 
 ''' <summary>
-''' One test per job of Form1, driving the real form against the e-VAT stand-in.
+''' One test per task of Form1, driving the real form against the e-VAT stand-in.
 ''' </summary>
 Public Class FormTests
     Private ReadOnly programFolder As String = Path.GetDirectoryName(GetType(Utils).Assembly.Location)
