@@ -104,6 +104,7 @@ Public Class frmFileViewer
         Dim tabs As Integer = 0
 
         'Elő header, hogy beállítsuk a karakterkészletet.
+        ' The box's font (designer) is this \f0\fs20 one: Mono threw while wrapping lines that began in another.
         rtfdata.AppendLine("{\rtf1\ansi\deff0{\fonttbl{\f0\fnil\fcharset0 Microsoft Sans Serif;}{\f1\fnil Microsoft Sans Serif;}}\viewkind4\uc1\pard\lang2052\f0\fs20")
         'Színtábla
         rtfdata.AppendLine("{\colortbl;\red0\green0\blue0;\red0\green0\blue255;\red165\green42\blue42;}")

@@ -39,12 +39,7 @@ namespace teszt_C.Tests
             var ready = new ManualResetEventSlim();
             var thread = new Thread(() =>
             {
-                // Mono's RichTextBox sometimes fails to cache a font's kerning while it creates its
-                // window (Line.RecalculateLine); the text still shows, so that one is not a failure.
-                Application.ThreadException += (sender, e) =>
-                {
-                    if (!e.Exception.StackTrace.Contains("System.Windows.Forms.Line.RecalculateLine")) uiFailure = e.Exception;
-                };
+                Application.ThreadException += (sender, e) => uiFailure = e.Exception;
                 uiControl = new Control();
                 uiControl.CreateControl();
                 ready.Set();

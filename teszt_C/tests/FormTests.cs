@@ -111,6 +111,10 @@ namespace teszt_C.Tests
             var shown = new List<string>();
             WithForm(StandInSettings(), form =>
             {
+                // As on a fresh start: Mono's RichTextBox kerning cache lives for the whole process. While the
+                // viewer's box had another font than its RTF, wrapping the schema made Mono add a font to it twice.
+                ((System.Collections.IDictionary)typeof(RichTextBox).Assembly.GetType("System.Windows.Forms.Line")
+                    .GetField("kerning_fonts", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Static).GetValue(null)).Clear();
                 ClickAndAnswer(form, "XSDButton", CloseViewer(shown));
                 Assert.Contains("VatDeclarationData", shown.Single());
             });

@@ -26,12 +26,7 @@ Public Module FormDriver
         Dim ready As New Threading.ManualResetEventSlim()
         Dim thread As New Threading.Thread(
             Sub()
-                ' Mono's RichTextBox sometimes fails to cache a font's kerning while it creates its
-                ' window (Line.RecalculateLine); the text still shows, so that one is not a failure.
-                AddHandler Application.ThreadException,
-                    Sub(sender, e)
-                        If Not e.Exception.StackTrace.Contains("System.Windows.Forms.Line.RecalculateLine") Then uiFailure = e.Exception
-                    End Sub
+                AddHandler Application.ThreadException, Sub(sender, e) uiFailure = e.Exception
                 uiControl = New Control()
                 uiControl.CreateControl()
                 ready.Set()

@@ -98,6 +98,9 @@ Public Class FormTests
         Dim shown As New List(Of String)
         WithForm(StandInSettings(),
                  Sub(form)
+                     ' As on a fresh start: Mono's RichTextBox kerning cache lives for the whole process. While the
+                     ' viewer's box had another font than its RTF, wrapping the schema made Mono add a font to it twice.
+                     DirectCast(GetType(RichTextBox).Assembly.GetType("System.Windows.Forms.Line").GetField("kerning_fonts", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), Collections.IDictionary).Clear()
                      ClickAndAnswer(form, "XSDButton", CloseViewer(shown))
                      Assert.Contains("VatDeclarationData", shown.Single())
                  End Sub)
