@@ -34,7 +34,9 @@ done
 
 # -noappdomain: unloading the tests' domain sometimes hangs Mono's timer thread after the last test.
 $xunit eVAT/tests/bin/Debug/net48/eVAT.Tests.dll -parallel none -noshadow -noappdomain
-# The programs' tests drive their windows under Xvfb, with the runner beside them (Application.StartupPath).
-for tests in teszt_vb/tests/bin/Debug/net48/tesztvb.Tests.dll teszt_C/tests/bin/Debug/net48/tesztC.Tests.dll; do
-    (cd "$(dirname "$tests")" && xvfb-run -a mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain)
-done
+# The programs' tests drive their windows under one Xvfb, with the runner beside them (Application.StartupPath).
+# Mono keeps the file dialog's last folder in ~/.mono/mwf_config, and its dialog spins when that folder is gone:
+# they run with a home of their own, and a hang ends the run.
+HOME=$(mktemp -d) timeout -k 10 900 xvfb-run -a bash -c 'for tests; do
+    (cd "$(dirname "$tests")" && mono xunit.console.exe "$(basename "$tests")" -parallel none -noshadow -noappdomain) || exit
+done' - teszt_vb/tests/bin/Debug/net48/tesztvb.Tests.dll teszt_C/tests/bin/Debug/net48/tesztC.Tests.dll
